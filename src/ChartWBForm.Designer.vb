@@ -1,0 +1,42 @@
+Partial Class ChartWBForm
+    Inherits System.Windows.Forms.Form
+
+    'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Wird vom Windows Form-Designer benötigt.
+    Private components As System.ComponentModel.IContainer
+
+    Friend WithEvents Button_Close As System.Windows.Forms.Button
+    'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
+    'Das Bearbeiten ist mit dem Windows Form-Designer möglich.
+    'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.Button_Close = New System.Windows.Forms.Button
+        '
+        'Button_Close
+        '
+        Me.Button_Close.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.Button_Close.Location = New System.Drawing.Point(1, 225)
+        Me.Button_Close.Size = New System.Drawing.Size(238, 20)
+        Me.Button_Close.Text = "Close Chart"
+        '
+        'ChartWBForm
+        '
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.ClientSize = New System.Drawing.Size(245, 320)
+        Me.ControlBox = False
+        Me.Controls.Add(Me.Button_Close)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Text = "GAviator"
+    End Sub
+
+End Class

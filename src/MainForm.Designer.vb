@@ -1,0 +1,54 @@
+Partial Public Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CheckBox_Starting_Gras_Wet As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Starting_Gras As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Starting_Gras_High As System.Windows.Forms.CheckBox
+    Friend WithEvents RadioButton_Starting_Interferenced_Snow As System.Windows.Forms.RadioButton
+    Friend WithEvents CheckBox_Starting_Gras_Damaged As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox_Landing_Slope As System.Windows.Forms.TextBox
+    Friend WithEvents Label_Landing_Units_RunwayDistances As System.Windows.Forms.Label
+    Friend WithEvents RadioButton_Landing_Interferenced_PowderSnow As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton_Landing_Interferenced_Slop As System.Windows.Forms.RadioButton
+    Friend WithEvents CheckBox_Landing_Interferenced As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Landing_Gras_Softened As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Landing_Gras_Wet As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Landing_Gras As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox_Landing_Gras_High As System.Windows.Forms.CheckBox
+    Friend WithEvents RadioButton_Landing_Interferenced_Snow As System.Windows.Forms.RadioButton
+    Friend WithEvents CheckBox_Landing_Gras_Damaged As System.Windows.Forms.CheckBox
+    Friend WithEvents Label_Landing_Line2 As System.Windows.Forms.Label
+    Friend WithEvents Label_Landing_Line1 As System.Windows.Forms.Label
+    Friend WithEvents Label_Landing_PressureAlt As System.Windows.Forms.Label
+    Friend WithEvents Label_Landing_DensityAlt As System.Windows.Forms.Label
+    Friend WithEvents Label_Aircraft1 As System.Windows.Forms.Label
+    Friend WithEvents Label_Aircraft2 As System.Windows.Forms.Label
+    Friend WithEvents Label_Aircraft3 As System.Windows.Forms.Label
+    Friend WithEvents Label_Aircraft4 As System.Windows.Forms.Label
+    Friend WithEvents Label_Aircraft5 As System.Windows.Forms.Label
+    Friend WithEvents Label_Landing_Spare_LandingDistance As System.Windows.Forms.Label
+    Friend WithEvents Label_Landing_Spare_LandingGroundRollDistance As System.Windows.Forms.Label
+    Friend WithEvents Label_Landing_Necessary_LandingDistance As System.Windows.Forms.Label
+    Friend WithEvents Label_Landing_Necessary_LandingGroundRollDistance As System.Windows.Forms.Label
+    Friend WithEvents Label_Landing_Performance_Distances_LandingDistance As System.Windows.Forms.Label
+    Friend WithEvents Label_Landing_Performance_Distances_LandingGroundRollDistance As System.Windows.Forms.Label
+    Friend WithEvents TextBox_Landing_Available_LandingGroundRollDistance As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Landing_Available_LandingDistance As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_StartTime As System.Windows.Forms.TextBox
+    Friend WithEvents Button_OpenRouteFile As System.Windows.Forms.Button
+    Friend WithEvents Button_CalculateRoute As System.Windows.Forms.Button
+    Friend WithEvents Button_OpenWaypointFile As System.Windows.Forms.Button
+    Friend WithEvents Label_Fuel_LineWhite As System.Windows.Forms.Label
+    Friend WithEvents Label_TankFill_Remark_1 As System.Windows.Forms.Label
+    Friend WithEvents TabControl_Main As System.Windows.Forms.TabControl
+    Friend WithEvents Label_Fuel_Line2 As System.Windows.Forms.Label
+    Friend WithEvents Label_FuelUsed_Remark As System.Windows.Forms.Label
+    Friend WithEvents Label_FuelUsed As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label_NotUsableFuel_Remark As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label_NotUsableFuel As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Button_Fuel_FuelSummary_Organize As System.Windows.Forms.Button
+    Friend WithEvents Button_Fuel_FuelSummary_Use As System.Windows.Forms.Button
+End Class
