@@ -9,7 +9,8 @@ Imports System.Threading
 ''' Runs every test on one UI thread. A Forms timer on that thread answers each modal dialog while
 ''' the program waits in it and notes its type in Dialogs: message boxes get the button named by
 ''' Answer and their text goes to Messages, the splash screen is closed as a click would, and other
-''' dialogs are handed to the next DialogActions entry, or closed, so no test waits on a person.
+''' dialogs are handed to the next DialogActions entry and closed after it, so no test waits on a
+''' person.
 ''' </summary>
 Friend Module Ui
 
@@ -21,6 +22,7 @@ Friend Module Ui
     Private ReadOnly work As New BlockingCollection(Of Action)
     Private ReadOnly handledForms As New HashSet(Of Form)
     Private uiThread As Thread
+    Private dialogFailure As Exception
 
     Public Function Data(ByVal fileName As String) As String
         Return Path.Combine(Path.GetDirectoryName(GetType(Ui).Assembly.Location), fileName)
@@ -42,8 +44,11 @@ Friend Module Ui
                          DialogActions.Clear()
                          handledForms.Clear()
                          Answer = "Yes"
+                         dialogFailure = Nothing
+                         File.Delete(Data("GAviatorSettings.xml"))
                          Try
                              testBody()
+                             If dialogFailure IsNot Nothing Then failure = dialogFailure
                          Catch ex As Exception
                              failure = ex
                          End Try
@@ -52,17 +57,16 @@ Friend Module Ui
                          Next
                          finished.Set()
                      End Sub)
-            Assert.True(finished.Wait(120000), "the test did not end within two minutes")
+            Assert.True(finished.Wait(60000), "the test did not end within a minute")
         End Using
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
     ''' <summary>
-    ''' Starts the program as Main does, on a fresh settings file holding the given key/value pairs,
-    ''' with MainForm's shared state as a new process has it.
+    ''' Starts the program as Main does, after storing the given key/value pairs in the settings,
+    ''' with MainForm's shared state as a new process has it. Each test begins with no settings.
     ''' </summary>
     Public Function StartProgram(ByVal ParamArray settings As String()) As MainForm
-        File.Delete(Data("GAviatorSettings.xml"))
         Dim appSettings As New AppSettings
         For i As Integer = 0 To settings.Length - 1 Step 2
             appSettings.SaveSetting(settings(i), settings(i + 1))
@@ -90,6 +94,15 @@ Friend Module Ui
     End Function
 
     ''' <summary>
+    ''' Shows the button's tab, as a user must before pressing it, and presses it.
+    ''' </summary>
+    Public Sub Press(ByVal button As Button)
+        Dim page As TabPage = TryCast(button.Parent, TabPage)
+        If page IsNot Nothing Then CType(page.Parent, TabControl).SelectedTab = page
+        button.PerformClick()
+    End Sub
+
+    ''' <summary>
     ''' Queues a dialog action that picks the named file in a FileSelectorForm and presses Select.
     ''' </summary>
     Public Sub SelectFile(ByVal fileName As String)
@@ -109,12 +122,18 @@ Friend Module Ui
         Next
     End Sub
 
+    ' The answer is posted to the dialog rather than given in the tick, so that the timer goes on
+    ' ticking for a dialog that the answer opens in its turn.
     Private Sub AnswerDialog(ByVal sender As Object, ByVal e As EventArgs)
         handledForms.RemoveWhere(Function(f) Not f.Visible)
         Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso (f.Modal OrElse TypeOf f Is SplashScreenForm) AndAlso Not handledForms.Contains(f))
         If dialog Is Nothing Then Return
         handledForms.Add(dialog)
         Dialogs.Add(dialog.GetType().Name)
+        dialog.BeginInvoke(New Action(Sub() Respond(dialog)))
+    End Sub
+
+    Private Sub Respond(ByVal dialog As Form)
         Dim messageField As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         If messageField IsNot Nothing Then
             Messages.Add(CStr(messageField.GetValue(dialog)))
@@ -125,10 +144,13 @@ Friend Module Ui
         ElseIf TypeOf dialog Is SplashScreenForm Then
             dialog.Close()
         ElseIf DialogActions.Count > 0 Then
-            DialogActions.Dequeue()(dialog)
-        Else
-            dialog.Close()
+            Try
+                DialogActions.Dequeue()(dialog)
+            Catch ex As Exception
+                dialogFailure = ex
+            End Try
         End If
+        If dialog.Visible Then dialog.Close()
     End Sub
 
 End Module
