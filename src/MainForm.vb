@@ -216,9 +216,10 @@ Partial Public Class MainForm
     ''' Imported from coredll.dll because Windows CE exports the window functions there instead of
     ''' user32.dll. Nothing for either argument matches any class or title. The result is
     ''' IntPtr.Zero when no window matches, so test it before passing it to SendMessage.
+    ''' className is marshalled as a plain string pointer, so that Nothing arrives as null.
     ''' </summary>
     Public Declare Function FindWindow Lib "coredll.dll" ( _
-                ByVal className As String, _
+                <MarshalAs(UnmanagedType.LPStr)> ByVal className As String, _
                 ByVal WindowsName As String) As IntPtr
 
     ''' <summary>
