@@ -351,15 +351,15 @@ Friend Module GeoFunctions
 	Public Function PointInPolygon(ByVal X As Double, ByVal Y As Double, ByVal PolygonXY(,) As Double) As Boolean
 		Try
 			Dim i As Integer
-			' Length counts every element of the n-by-2 array, so this is the last row index. Only
-			' rows 1 through this row are read as corners, and row 0 is not used.
+			' Length counts every element of the n-by-2 array, so this is the last row index. Rows 0
+			' through this row are the corners.
 			Dim NoOfCorners As Int16 = CShort((PolygonXY.Length / 2) - 1)
 
 			' Get start angle for loop
-			Dim Angle As Single = GetAngle(PolygonXY(NoOfCorners, 0), PolygonXY(NoOfCorners, 1), X, Y, PolygonXY(1, 0), PolygonXY(1, 1))
+			Dim Angle As Single = GetAngle(PolygonXY(NoOfCorners, 0), PolygonXY(NoOfCorners, 1), X, Y, PolygonXY(0, 0), PolygonXY(0, 1))
 
 			' Loop through all polygons corners
-			For i = 1 To NoOfCorners - 1
+			For i = 0 To NoOfCorners - 1
 
 				' Add up angles
 				Angle = Angle + GetAngle(PolygonXY(i, 0), PolygonXY(i, 1), X, Y, PolygonXY(i + 1, 0), PolygonXY(i + 1, 1))

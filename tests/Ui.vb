@@ -83,10 +83,15 @@ Friend Module Ui
     End Function
 
     ''' <summary>
-    ''' Starts the program with the aircraft, waypoint and route files loaded as defaults.
+    ''' Starts the program with the aircraft, waypoint and route files loaded as defaults: the
+    ''' samples, or the test's own Trainer aircraft and Fields waypoints with a route of data/.
     ''' </summary>
-    Public Function StartWithRoute(Optional ByVal routeFile As String = "samples/Trip.rt2", Optional ByVal aircraftFile As String = "samples/C172.aft") As MainForm
-        Return StartProgram("DefaultAircraftFileName", Data(aircraftFile), "DefaultWaypointFileName", Data("samples/Test.wpt"), "DefaultRouteFileName", Data(routeFile))
+    Public Function StartWithRoute(Optional ByVal routeFile As String = "samples/Trip.rt2", Optional ByVal aircraftFile As String = "samples/C172.aft", Optional ByVal waypointFile As String = "samples/Test.wpt") As MainForm
+        Return StartProgram("DefaultAircraftFileName", Data(aircraftFile), "DefaultWaypointFileName", Data(waypointFile), "DefaultRouteFileName", Data(routeFile))
+    End Function
+
+    Public Function StartTrainer(Optional ByVal routeFile As String = "data/Hop.rt2") As MainForm
+        Return StartWithRoute(routeFile, "data/Trainer.aft", "data/Fields.wpt")
     End Function
 
     Public Function RouteTable() As DataTable
