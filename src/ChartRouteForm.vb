@@ -93,10 +93,11 @@ Public Class ChartRouteForm
         Dim Width As Double = posX + widthX - (2 * arrow)
         Dim Height As Double = posY + widthY - (2 * arrow)
 
-        ' If no route is loaded, just exit.
+        ' If no route is loaded, just exit. The form closes before the message, so that no
+        ' repaint while the message is shown asks again.
         If waypoints Is Nothing Then
-            MsgBox("No Route loaded!")
             Me.Close()
+            MsgBox("No Route loaded!")
             Return
         End If
         chart.FillRectangle(New SolidBrush(Color.Gray), New Rectangle(originX, originY, Width, Height))

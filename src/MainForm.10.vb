@@ -200,6 +200,37 @@ Partial Public Class MainForm
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Hands the calculated route to the profile chart: name, summed distance, altitude and summed
+    ''' minutes of each row. Without a calculated route the chart gets Nothing and says so itself.
+    ''' </summary>
+    Private Sub Button_RouteChart_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_RouteChart.Click
+        Try
+            Dim newChartForm As New ChartRouteForm
+            Dim tableR As DataTable = CType(Me.DataGridRoute.DataSource, DataTable)
+            newChartForm.waypoints = Nothing
+            If Not (tableR Is Nothing) AndAlso tableR.Rows.Count > 1 AndAlso tableR.Rows(1)("DIST_LEG") <> "-" Then
+                Dim waypoints(tableR.Rows.Count - 1, 3) As String
+                Dim minutes As Double = 0
+                waypoints(0, 1) = "0"
+                For i As Integer = 0 To tableR.Rows.Count - 1
+                    If i > 0 Then
+                        waypoints(i, 1) = CStr(tableR.Rows(i)("DIST_SUM"))
+                        minutes = minutes + TimeSpan.Parse(CStr(tableR.Rows(i)("TIME_LEG"))).TotalMinutes
+                    End If
+                    waypoints(i, 0) = CStr(tableR.Rows(i)("WP"))
+                    waypoints(i, 2) = CStr(tableR.Rows(i)("ALT_ELEV"))
+                    waypoints(i, 3) = CStr(minutes)
+                Next
+                newChartForm.waypoints = waypoints
+            End If
+            newChartForm.ShowDialog()
+        Catch ex As Exception
+            Cursor.Current = Cursors.Default
+            MsgBox(ex.ToString)
+        End Try
+    End Sub
+
     Private Sub ComboBox_AlternateAirport_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox_AlternateAirport.SelectedIndexChanged
         'redraw labels if ComboBox_AlternateAirport changed with empty values
         Me.Label_Taxifuel.Text = 0

@@ -41,6 +41,7 @@ Partial Public Class MainForm
         Me.TextBox_StartTime = New System.Windows.Forms.TextBox
         Me.ComboBox_Powersettings = New System.Windows.Forms.ComboBox
         Me.Button_SaveRoute = New System.Windows.Forms.Button
+        Me.Button_RouteChart = New System.Windows.Forms.Button
         Me.TextBox_ALTELEV = New System.Windows.Forms.TextBox
         Me.Button_RouteFormatChange = New System.Windows.Forms.Button
         Me.Button_SetValues = New System.Windows.Forms.Button
@@ -476,6 +477,7 @@ Partial Public Class MainForm
         Me.TabPage_Route.Controls.Add(Me.TextBox_StartTime)
         Me.TabPage_Route.Controls.Add(Me.ComboBox_Powersettings)
         Me.TabPage_Route.Controls.Add(Me.Button_SaveRoute)
+        Me.TabPage_Route.Controls.Add(Me.Button_RouteChart)
         Me.TabPage_Route.Controls.Add(Me.TextBox_ALTELEV)
         Me.TabPage_Route.Controls.Add(Me.Button_RouteFormatChange)
         Me.TabPage_Route.Controls.Add(Me.Button_SetValues)
@@ -509,7 +511,7 @@ Partial Public Class MainForm
         'ComboBox_Powersettings
         '
         Me.ComboBox_Powersettings.Location = New System.Drawing.Point(80, 203)
-        Me.ComboBox_Powersettings.Size = New System.Drawing.Size(159, 21)
+        Me.ComboBox_Powersettings.Size = New System.Drawing.Size(85, 21)
         '
         'Button_SaveRoute
         '
@@ -518,6 +520,13 @@ Partial Public Class MainForm
         Me.Button_SaveRoute.Location = New System.Drawing.Point(166, 225)
         Me.Button_SaveRoute.Size = New System.Drawing.Size(73, 20)
         Me.Button_SaveRoute.Text = "Save Route"
+        '
+        'Button_RouteChart
+        '
+        Me.Button_RouteChart.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular)
+        Me.Button_RouteChart.Location = New System.Drawing.Point(166, 203)
+        Me.Button_RouteChart.Size = New System.Drawing.Size(73, 20)
+        Me.Button_RouteChart.Text = "Chart"
         '
         'TextBox_ALTELEV
         '

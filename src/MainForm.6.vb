@@ -155,6 +155,7 @@ Partial Public Class MainForm
             Me.ComboBox_SetStartTimeSwitch.BackColor = Me.ColorElements_ActionButtonsBack
             Me.TextBox_StartTime.BackColor = Me.ColorElements_InputFieldsBack
             Me.Button_SaveRoute.BackColor = Me.ColorElements_ActionButtonsBack
+            Me.Button_RouteChart.BackColor = Me.ColorElements_ActionButtonsBack
             Me.ComboBox_AlternateAirport.BackColor = Me.ColorElements_ActionButtonsBack
 
             Me.Button_CalculateFuel.BackColor = Me.ColorElements_ActionButtonsBack

@@ -99,6 +99,7 @@ Partial Public Class MainForm
     Friend WithEvents ComboBox_SetStartTimeSwitch As System.Windows.Forms.ComboBox
     Friend WithEvents ComboBox_OrderBy As System.Windows.Forms.ComboBox
     Friend WithEvents Button_SaveRoute As System.Windows.Forms.Button
+    Friend WithEvents Button_RouteChart As System.Windows.Forms.Button
     Friend WithEvents Button_ShowChart As System.Windows.Forms.Button
     Friend WithEvents TrackBar_Fuel As System.Windows.Forms.TrackBar
     Friend WithEvents Label13 As System.Windows.Forms.Label
