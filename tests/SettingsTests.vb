@@ -68,12 +68,12 @@ Public Class SettingsTests
     Public Sub ExitStoresTheLoadedFilesAsDefaultsWhenAnsweredYes()
         Ui.Run(Sub()
                    Dim program As MainForm = Ui.StartProgram("RouteFolder", Ui.Data("data"), "DefaultAircraftFileName", Ui.Data("samples/C172.aft"), "DefaultWaypointFileName", Ui.Data("samples/Test.wpt"), "DefaultRouteFileName", Ui.Data("samples/Trip.rt2"))
-                   Ui.SelectFile("Short.rt2")
+                   Ui.SelectFile("Hop.rt2")
                    Ui.Press(program.Button_OpenRouteFile)
                    program.MenuItem_Exit.PerformClick()
                    Assert.False(program.Visible)
                    Assert.Equal({"Do you really want to exit?" & vbNewLine & "(Note: All manually entered values are lost!)", "Save actual loaded Aircraft-, Route- and Wayppoint-Files as default?"}, Ui.Messages)
-                   Assert.Equal(Ui.Data("data") & "\Short.rt2", New AppSettings().GetSetting("DefaultRouteFileName"))
+                   Assert.Equal(Ui.Data("data") & "\Hop.rt2", New AppSettings().GetSetting("DefaultRouteFileName"))
                End Sub)
     End Sub
 
