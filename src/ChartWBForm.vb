@@ -60,10 +60,11 @@ Public Class ChartWBForm
             Dim Width As Double = posX + widthX - (2 * arrow)
             Dim Height As Double = posY + widthY - (2 * arrow)
 
-            ' If no aircraft is loaded, just exit.
+            ' If no aircraft is loaded, just exit. The form closes before the message, so that
+            ' no repaint while the message is shown asks again.
             If envelope Is Nothing Then
-                MsgBox("No Aircraft loaded!")
                 Me.Close()
+                MsgBox("No Aircraft loaded!")
                 Exit Sub
             End If
 

@@ -19,4 +19,29 @@ Public Class WeightBalanceTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ChartShowsTheEnvelopeWithTheStartPointOrSaysNoAircraftIsLoaded()
+        Ui.Run(Sub()
+                   Dim program As MainForm = Ui.StartProgram()
+                   Ui.DialogActions.Enqueue(Sub(dialog) dialog.Refresh())
+                   Ui.Press(program.Button_ShowChart)
+                   Assert.Equal({"No Aircraft loaded!"}, Ui.Messages)
+                   program.Dispose()
+                   Ui.Messages.Clear()
+
+                   program = Ui.StartProgram("DefaultAircraftFileName", Ui.Data("data/Trainer.aft"))
+                   Dim chart As ChartWBForm = Nothing
+                   Ui.DialogActions.Enqueue(Sub(dialog)
+                                                chart = CType(dialog, ChartWBForm)
+                                                chart.Refresh()
+                                            End Sub)
+                   Ui.Press(program.Button_ShowChart)
+                   Assert.Equal({0.9, 600, 1.2, 600}, {chart.envelope(0, 0), chart.envelope(0, 1), chart.envelope(4, 0), chart.envelope(4, 1)})
+                   Assert.Equal({2, 4}, {chart.points.GetLength(0), chart.points.GetLength(1)})
+                   Assert.Equal({0.95, 752, 0}, {chart.points(0, 0), chart.points(0, 1), chart.points(0, 2)})
+                   Assert.Equal({"Moment (m)", "Weight (kg)"}, {chart.labelX, chart.labelY})
+                   Assert.Empty(Ui.Messages)
+               End Sub)
+    End Sub
+
 End Class
