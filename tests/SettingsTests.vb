@@ -33,13 +33,16 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub CancelDropsEditsAndTheLoadedFilesAreShown()
+    Public Sub LoadedFilesAreShownAndSetAsDefaultAndCancelDropsEdits()
         Ui.Run(Sub()
                    Dim program As MainForm = Ui.StartWithRoute()
                    Dim shownFiles As String() = Nothing
                    Ui.DialogActions.Enqueue(Sub(dialog)
                                                 Dim settingsDialog As AppSettingsForm = CType(dialog, AppSettingsForm)
                                                 settingsDialog.Button_SeeActualLoadedFiles.PerformClick()
+                                                settingsDialog.TextBox_DefaultRouteFileName.Text = ""
+                                                settingsDialog.Button_SetActualLoadedFilesAsDefault.PerformClick()
+                                                Assert.Equal(MainForm.ActualRouteFileName, settingsDialog.TextBox_DefaultRouteFileName.Text)
                                                 settingsDialog.TextBox_OziFolder.Text = "\nowhere"
                                                 settingsDialog.Button_CancelConfiguration.PerformClick()
                                             End Sub)
