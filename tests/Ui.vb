@@ -7,17 +7,16 @@ Imports System.Threading
 
 ''' <summary>
 ''' Runs every test on one UI thread. A Forms timer on that thread answers each modal dialog while
-''' the program waits in it and notes its type in Dialogs: message boxes get the button named by
-''' Answer and their text goes to Messages, the splash screen is closed as a click would, and other
-''' dialogs are handed to the next DialogActions entry and closed after it, so no test waits on a
-''' person.
+''' the program waits in it and notes its type in Dialogs: message boxes are answered Yes, or OK
+''' where they have no Yes, and their text goes to Messages, the splash screen is closed as a click
+''' would, and other dialogs are handed to the next DialogActions entry and closed after it, so no
+''' test waits on a person.
 ''' </summary>
 Friend Module Ui
 
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Dialogs As New List(Of String)
     Public ReadOnly DialogActions As New Queue(Of Action(Of Form))
-    Public Answer As String = "Yes"
 
     Private ReadOnly work As New BlockingCollection(Of Action)
     Private ReadOnly handledForms As New HashSet(Of Form)
@@ -43,7 +42,6 @@ Friend Module Ui
                          Dialogs.Clear()
                          DialogActions.Clear()
                          handledForms.Clear()
-                         Answer = "Yes"
                          dialogFailure = Nothing
                          File.Delete(Data("GAviatorSettings.xml"))
                          Try
@@ -143,7 +141,7 @@ Friend Module Ui
         If messageField IsNot Nothing Then
             Messages.Add(CStr(messageField.GetValue(dialog)))
             Dim buttons As Button() = dialog.Controls.OfType(Of Button).ToArray()
-            Dim answerButton As Button = buttons.FirstOrDefault(Function(b) b.Text = Answer)
+            Dim answerButton As Button = buttons.FirstOrDefault(Function(b) b.Text = "Yes")
             If answerButton Is Nothing Then answerButton = buttons.First()
             answerButton.PerformClick()
         ElseIf TypeOf dialog Is SplashScreenForm Then
