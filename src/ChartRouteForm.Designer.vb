@@ -34,7 +34,7 @@ Partial Class ChartRouteForm
         '
         Me.Button_SwitchTimeDistance.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Button_SwitchTimeDistance.Location = New System.Drawing.Point(60, 205)
-        Me.Button_SwitchTimeDistance.Size = New System.Drawing.Size(125, 18)
+        Me.Button_SwitchTimeDistance.Size = New System.Drawing.Size(125, 20)
         Me.Button_SwitchTimeDistance.Text = "Distance (NM)"
         '
         'ChartRouteForm

@@ -2180,12 +2180,12 @@ Partial Public Class MainForm
         '
         'MainForm
         '
+        Me.Menu = Me.MainMenu
         Me.ClientSize = New System.Drawing.Size(249, 273)
         Me.ControlBox = False
         Me.Controls.Add(Me.TabControl_Main)
         Me.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Bold)
         Me.MaximizeBox = False
-        Me.Menu = Me.MainMenu
         Me.MinimizeBox = False
         Me.Text = "GAviator"
 
