@@ -166,7 +166,7 @@ Public Class CalculatorForm
             End If
 
             'Berechnung Sunrise und Sunset zu ausgewähltem Airport
-            If Me.ComboBox_Waypoints.Text <> "No Airport selected!" And Me.ComboBox_Waypoints.Text <> "" And Me.ComboBox_Waypoints.Text <> "No Waypoints loaded!" Then
+            If currentDate.Year <> 1000 And Me.ComboBox_Waypoints.Text <> "No Airport selected!" And Me.ComboBox_Waypoints.Text <> "" And Me.ComboBox_Waypoints.Text <> "No Waypoints loaded!" Then
                 ' The coordinates are read back from the trailing "[Lat/Long]" that
                 ' PopulateWaypoints appends. LastIndexOf picks that tail even if the remark
                 ' contains brackets. Splitting at "/" then gives latitude first and longitude
@@ -220,7 +220,7 @@ Public Class CalculatorForm
                 Me.ComboBox_Waypoints.Items.Clear()
                 Me.ComboBox_Waypoints.Items.Add("No Waypoints loaded!")
                 Me.ComboBox_Waypoints.SelectedItem = "No Waypoints loaded!"
-            ElseIf DT.Rows(1) Is Nothing Then
+            ElseIf DT.Rows.Count = 0 Then
                 Me.ComboBox_Waypoints.Items.Clear()
                 Me.ComboBox_Waypoints.Items.Add("No Waypoints loaded!")
                 Me.ComboBox_Waypoints.SelectedItem = "No Waypoints loaded!"

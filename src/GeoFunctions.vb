@@ -259,15 +259,15 @@ Friend Module GeoFunctions
 	Public Function ConvertGeoMinInGeoDec(ByVal GeoMin As String) As Double
 		Try
 			Dim GeoMinArray() As String = GeoMin.Split(CChar("°"))
-			' The degree part carries the sign. The minutes are added in the same direction.
-			' Example: "-047°12.5" gives -47.2083.
+			' The leading "-" of the degree text carries the sign, also for "-000°". The minutes
+			' are added in the same direction. Example: "-047°12.5" gives -47.2083.
 			Dim GeoMinDeg As Double = Double.Parse(GeoMinArray(0), MainForm.cultureInfoDevice)
 			' A string without "°" leaves only one element, and reading element 1 throws
 			' IndexOutOfRangeException.
 			Dim GeoMinFraction As Double = Double.Parse(GeoMinArray(1), MainForm.cultureInfoDevice) / 60
 
 			' Add degrees and minutes
-			If GeoMinDeg > 0 Then
+			If Not GeoMinArray(0).Trim().StartsWith("-") Then
 				ConvertGeoMinInGeoDec = GeoMinDeg + GeoMinFraction
 			Else
 				ConvertGeoMinInGeoDec = GeoMinDeg - GeoMinFraction

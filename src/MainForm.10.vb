@@ -49,8 +49,8 @@ Partial Public Class MainForm
             Dim table As DataTable = CType(Me.DataGridWaypoint.DataSource, DataTable)
             If table Is Nothing Then
                 MsgBox("No Waypoints loaded!") 'no waypoints loaded
-            ElseIf table.Rows(1) Is Nothing Then
-                MsgBox("No correct Waypoints loaded!") 'if no rows in table then check if row(1) exists
+            ElseIf table.Rows.Count = 0 Then
+                MsgBox("No correct Waypoints loaded!") 'no rows in table
             Else
                 Dim dv As DataView = New DataView
                 dv = table.DefaultView

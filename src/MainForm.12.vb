@@ -496,6 +496,8 @@ Partial Public Class MainForm
             Dim l_AppSettings As New AppSettingsForm()
             ' ShowDialog is modal, so the main form waits until the settings form closes.
             l_AppSettings.ShowDialog()
+            ' A form shown with ShowDialog is left to its caller to dispose.
+            l_AppSettings.Dispose()
 
 
         Catch ex As Exception

@@ -102,7 +102,7 @@ Partial Public Class MainForm
             'Use
             If Button_Fuel_FuelSummary_Use.Text = "Use" Then
                 'check fuel level, if too high then stop.
-                If FuelSummary > TrackBar_Fuel.Maximum Then
+                If FuelSummary > TrackBar_Fuel.Maximum - TrackBar_Fuel.Minimum Then
                     MsgBox("Fuel from 'Fuel summary' is bigger than the complete Tank-Fill!" & vbCrLf & "Fuel summary is not used!")
                     Button_Fuel_FuelSummary_Use.Text = "Use"
                     Exit Sub
@@ -135,6 +135,7 @@ Partial Public Class MainForm
         Try
             Dim f As New CalculatorForm
             f.ShowDialog()
+            f.Dispose()
         Catch ex As System.Exception
             System.Windows.Forms.Cursor.Current = Cursors.Default
             MsgBox(ex.ToString)

@@ -227,6 +227,7 @@ Partial Public Class MainForm
                     MsgBox("Default Aircraft-File " & vbNewLine & DefaultAircraftFileName & vbNewLine & " does not exist! Please check your configurations!")
                     Dim frmAppSettings As New AppSettingsForm
                     frmAppSettings.ShowDialog()
+                    frmAppSettings.Dispose()
                     LoadAircraftFile(DefaultAircraftFileName)
                 Else
                     LoadAircraftFile(DefaultAircraftFileName)
@@ -240,6 +241,7 @@ Partial Public Class MainForm
                     MsgBox("Default Waypoint-File " & vbNewLine & DefaultWaypointFileName & vbNewLine & " does not exist! Please check your configurations!")
                     Dim frmAppSettings As New AppSettingsForm
                     frmAppSettings.ShowDialog()
+                    frmAppSettings.Dispose()
                     LoadWaypointFile(DefaultWaypointFileName)
                 Else
                     LoadWaypointFile(DefaultWaypointFileName)
@@ -251,6 +253,7 @@ Partial Public Class MainForm
                     MsgBox("Default Route-File " & vbNewLine & DefaultRouteFileName & vbNewLine & " does not exist! Please check your configurations!")
                     Dim frmAppSettings As New AppSettingsForm
                     frmAppSettings.ShowDialog()
+                    frmAppSettings.Dispose()
                     LoadRouteFile(DefaultRouteFileName)
                 Else
                     LoadRouteFile(DefaultRouteFileName)
@@ -448,8 +451,9 @@ Partial Public Class MainForm
             Label_FuelComplete_Remark.Text = ""
 
             ' Must be zero before CalculateWB so weight and balance is not computed with the old
-            ' fuel amount.
+            ' fuel amount, and the trip fuel so the fuel summary does not add the old route's.
             FuelComplete = 0
+            FuelUsed = 0
 
             CalculateWB()
 

@@ -37,7 +37,7 @@ Partial Public Class MainForm
                 Return "?"
             End If
 
-            If dt_WP.Rows(1) Is Nothing Then
+            If dt_WP.Rows.Count = 0 Then
                 Return "?"
             End If
 
@@ -98,7 +98,7 @@ Partial Public Class MainForm
 
             If dt_Route Is Nothing Then
                 MsgBox("No Route loaded!")
-            ElseIf dt_Route.Rows(1) Is Nothing Then
+            ElseIf dt_Route.Rows.Count < 2 Then
                 MsgBox("No correct Route loaded!")
             Else
                 If ComboBox_Powersettings.SelectedIndex = -1 Then
@@ -308,7 +308,7 @@ Partial Public Class MainForm
 
             If dt_WP Is Nothing Then
                 MsgBox("No Waypoints loaded!")
-            ElseIf dt_WP.Rows(1) Is Nothing Then
+            ElseIf dt_WP.Rows.Count = 0 Then
                 MsgBox("No correct Waypoints loaded!")
             ElseIf destLat <> 0 And destLong <> 0 Then
                 Dim values_dist() As Double

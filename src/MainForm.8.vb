@@ -115,6 +115,8 @@ Partial Public Class MainForm
 			DataGridWaypoint.DataSource = oDataTable
 			ActualWaypointFileName = waypointFileName
 
+			' An index that stays 0 raises no change event, so the new table is ordered here.
+			If ComboBox_OrderBy.SelectedIndex = 0 Then ComboBox_OrderBy_SelectedIndexChanged(ComboBox_OrderBy, EventArgs.Empty)
 			ComboBox_OrderBy.SelectedIndex = 0
 			Cursor.Current = Cursors.Default
 		Catch ex As Exception
@@ -141,6 +143,7 @@ Partial Public Class MainForm
 				oAppSettings = New AppSettingsForm
 				Cursor.Current = Cursors.Default
 				oAppSettings.ShowDialog
+				oAppSettings.Dispose
 				Exit Sub
 			End If
 
@@ -215,7 +218,7 @@ Partial Public Class MainForm
 
 			If oTableWaypoint Is Nothing Then
 				Microsoft.VisualBasic.MsgBox ("No Waypoints loaded!")
-			elseif oTableWaypoint.Rows(1) Is Nothing then
+			elseif oTableWaypoint.Rows.Count = 0 then
 				Microsoft.VisualBasic.MsgBox ("No correct Waypoints loaded!")
 			else
 				if TextBox_ActPos_Lat.Text.Length < 1 or TextBox_ActPos_Long.Text.Length < 1 then

@@ -3,17 +3,18 @@ Option Explicit On
 
 ''' <summary>
 ''' Sunrise and sunset from the standard solar equations. Latitude and longitude are decimal
-''' degrees, north and east positive. The result is the time of day as a fraction of a day, in
-''' UTC shifted by timezone hours and one more hour when dlstime is 1.
+''' degrees, north and east positive. The result is the time of day as a fraction of a day (0 to
+''' 1, so far east a sunrise can be of the day before), in UTC shifted by timezone hours and one
+''' more hour when dlstime is 1.
 ''' </summary>
 Friend Module SunriseSunsetFunctions
 
     Public Function sunrise(ByVal latitude As Double, ByVal longitude As Double, ByVal year As Integer, ByVal month As Integer, ByVal day As Integer, ByVal timezone As Double, ByVal dlstime As Integer) As Double
-        Return SunEventTime(True, latitude, longitude, year, month, day) + (timezone + dlstime) / 24
+        Return GeoFunctions.Modulo(SunEventTime(True, latitude, longitude, year, month, day) + (timezone + dlstime) / 24, 1)
     End Function
 
     Public Function sunset(ByVal latitude As Double, ByVal longitude As Double, ByVal year As Integer, ByVal month As Integer, ByVal day As Integer, ByVal timezone As Double, ByVal dlstime As Integer) As Double
-        Return SunEventTime(False, latitude, longitude, year, month, day) + (timezone + dlstime) / 24
+        Return GeoFunctions.Modulo(SunEventTime(False, latitude, longitude, year, month, day) + (timezone + dlstime) / 24, 1)
     End Function
 
     ' UTC time of the event as a fraction of a day. The sun's position is taken at solar noon

@@ -79,6 +79,29 @@ Public Class AircraftAndWaypointTests
                    Assert.Equal("Dist", program.ComboBox_OrderBy.Text)
                    Assert.Equal({"CHARLIE", "BRAVO", "DELTA", "ALPHA"}, view.Cast(Of DataRowView).Select(Function(row) CStr(row("WP"))).ToArray())
                    Assert.Equal({0, 19.9}, {CDbl(view(0)("DIST")), CDbl(view(1)("DIST"))})
+
+                   ' East of Greenwich by less than one degree
+                   program.TextBox_ActPos_Lat.Text = "048°00" & separator & "00"
+                   program.TextBox_ActPos_Long.Text = "000°30" & separator & "00"
+                   Ui.Press(program.Button_SortNextWaypoints)
+                   Assert.Equal({"ALPHA", "301"}, {CStr(view(0)("WP")), CStr(Math.Round(CDbl(view(0)("DIST"))))})
+                   Assert.Empty(Ui.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ASingleWaypointFileIsLoadedInTheOrderShownAndSorted()
+        Ui.Run(Sub()
+                   Dim program As MainForm = Ui.StartProgram("DefaultWaypointFileName", Ui.Data("data/Fields.wpt"), "WaypointFolder", Ui.Data("data"))
+                   Dim separator As String = MainForm.cultureInfoDevice.NumberFormat.CurrencyDecimalSeparator
+                   Ui.SelectFile("One.wpt")
+                   Ui.Press(program.Button_OpenWaypointFile)
+                   Dim waypoints As DataTable = CType(MainForm.DataGridWaypoint.DataSource, DataTable)
+                   Assert.Equal({"ID", "ID ASC"}, {program.ComboBox_OrderBy.Text, waypoints.DefaultView.Sort})
+                   program.TextBox_ActPos_Lat.Text = "035°00" & separator & "00"
+                   program.TextBox_ActPos_Long.Text = "139°00" & separator & "00"
+                   Ui.Press(program.Button_SortNextWaypoints)
+                   Assert.Equal({"RJTT", "51"}, {CStr(waypoints.Rows(0)("WP")), CStr(Math.Round(CDbl(waypoints.Rows(0)("DIST"))))})
                    Assert.Empty(Ui.Messages)
                End Sub)
     End Sub

@@ -48,19 +48,42 @@ Public Class FuelTests
                    Assert.Equal({84, "Do not use"}, {program.TrackBar_Fuel.Value, program.Button_Fuel_FuelSummary_Use.Text})
                    Ui.Press(program.Button_Fuel_FuelSummary_Use)
                    Assert.Equal({100, "Use"}, {program.TrackBar_Fuel.Value, program.Button_Fuel_FuelSummary_Use.Text})
+                   Assert.Empty(Ui.Messages)
+               End Sub)
+    End Sub
 
-                   Ui.DialogActions.Enqueue(Sub(dialog)
-                                                Dim summary As FuelSummaryForm = CType(dialog, FuelSummaryForm)
-                                                For i As Integer = 1 To 6
-                                                    summary.Button_FuelSummary_AddActualRoute.PerformClick()
-                                                Next
-                                                summary.Button_Close.PerformClick()
-                                            End Sub)
+    <Fact>
+    Public Sub FuelSummaryMustLeaveTheUnusableFuelAndTakesNothingOfAnUncalculatedRoute()
+        Ui.Run(Sub()
+                   ' C172: 200 l with 10 l not usable; the sample trip takes 22 l at 65 %
+                   Dim program As MainForm = Ui.StartWithRoute()
+                   MainForm.RouteFolder = Ui.Data("samples")
+                   program.ComboBox_Powersettings.SelectedIndex = 0
+                   Ui.Press(program.Button_CalculateRoute)
+                   Ui.Press(program.Button_CalculateFuel)
+                   Dim lastEntry As String = Nothing
+                   Dim addRoute = Sub(times As Integer) Ui.DialogActions.Enqueue(Sub(dialog)
+                                                                                     Dim summary As FuelSummaryForm = CType(dialog, FuelSummaryForm)
+                                                                                     For i As Integer = 1 To times
+                                                                                         summary.Button_FuelSummary_AddActualRoute.PerformClick()
+                                                                                     Next
+                                                                                     lastEntry = CStr(summary.ListBox_FuelSummary.Items(summary.ListBox_FuelSummary.Items.Count - 1))
+                                                                                     summary.Button_Close.PerformClick()
+                                                                                 End Sub)
+                   addRoute(9)
                    Ui.Press(program.Button_Fuel_FuelSummary_Organize)
-                   Assert.Equal(112, MainForm.FuelSummary)
+                   Assert.Equal(198, MainForm.FuelSummary)
                    Ui.Press(program.Button_Fuel_FuelSummary_Use)
-                   Assert.Equal({100, "Use"}, {program.TrackBar_Fuel.Value, program.Button_Fuel_FuelSummary_Use.Text})
-                   Assert.StartsWith("Fuel from 'Fuel summary' is bigger than the complete Tank-Fill!", Ui.Messages.Last())
+                   Assert.Equal({200, "Use"}, {program.TrackBar_Fuel.Value, program.Button_Fuel_FuelSummary_Use.Text})
+                   ' Closing the summary tries it twice, the Use button once more
+                   Assert.Equal(Enumerable.Repeat("Fuel from 'Fuel summary' is bigger than the complete Tank-Fill!" & vbCrLf & "Fuel summary is not used!", 3), Ui.Messages)
+
+                   Ui.SelectFile("Trip.rt2")
+                   Ui.Press(program.Button_OpenRouteFile)
+                   addRoute(1)
+                   Ui.Press(program.Button_Fuel_FuelSummary_Organize)
+                   Assert.StartsWith("0 l (", lastEntry)
+                   Assert.Equal(198, MainForm.FuelSummary)
                End Sub)
     End Sub
 

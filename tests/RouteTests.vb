@@ -131,6 +131,15 @@ Public Class RouteTests
     End Sub
 
     <Fact>
+    Public Sub NoWaypointsAndARouteWithoutTwoPointsGiveTheirMessages()
+        Ui.Run(Sub()
+                   Dim program As MainForm = Ui.StartProgram("DefaultAircraftFileName", Ui.Data("data/Trainer.aft"), "DefaultWaypointFileName", Ui.Data("data/Empty.wpt"), "DefaultRouteFileName", Ui.Data("data/Empty.rt2"))
+                   Ui.Press(program.Button_CalculateRoute)
+                   Assert.Equal({"No correct Waypoints loaded!", "Route not valid!", "No correct Route loaded!"}, Ui.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub UnreachableClimbIsReportedAndWindDirectionMustBeBelow360()
         Ui.Run(Sub()
                    Dim program As MainForm = Ui.StartTrainer("data/Steep.rt2")

@@ -68,6 +68,29 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub DialogsThatShowedAMessageAreDisposedOnceClosed()
+        Ui.Run(Sub()
+                   ' Under Mono the finalizer of such a dialog left undisposed can end the program
+                   Dim program As MainForm = Ui.StartProgram("DefaultWaypointFileName", Ui.Data("data/One.wpt"))
+                   Dim shown As New List(Of Form)
+                   Ui.DialogActions.Enqueue(Sub(dialog)
+                                                shown.Add(dialog)
+                                                CType(dialog, AppSettingsForm).Button_CancelConfiguration.PerformClick()
+                                            End Sub)
+                   program.MenuItem_Config.PerformClick()
+                   Ui.DialogActions.Enqueue(Sub(dialog)
+                                                shown.Add(dialog)
+                                                Dim calculator As CalculatorForm = CType(dialog, CalculatorForm)
+                                                calculator.ComboBox_Date.Text = "31.02.2027"
+                                                calculator.ComboBox_Waypoints.SelectedIndex = 1
+                                            End Sub)
+                   program.MenuItem_Calculator.PerformClick()
+                   Assert.Equal({"Configuration not saved!", "Attention: This is not a valid date!"}, Ui.Messages)
+                   Assert.Equal({True, True}, shown.Select(Function(dialog) dialog.IsDisposed))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ExitStoresTheLoadedFilesAsDefaultsWhenAnsweredYes()
         Ui.Run(Sub()
                    Dim program As MainForm = Ui.StartProgram("RouteFolder", Ui.Data("data"), "DefaultAircraftFileName", Ui.Data("samples/C172.aft"), "DefaultWaypointFileName", Ui.Data("samples/Test.wpt"), "DefaultRouteFileName", Ui.Data("samples/Trip.rt2"))
