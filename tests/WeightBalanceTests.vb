@@ -27,7 +27,9 @@ Public Class WeightBalanceTests
                    Ui.Press(program.Button_ShowChart)
                    Assert.Equal({"No Aircraft loaded!"}, Ui.Messages)
                    program.Dispose()
+                   ' The chart that closed itself may be gone before the dialog timer saw it
                    Ui.Messages.Clear()
+                   Ui.DialogActions.Clear()
 
                    program = Ui.StartProgram("DefaultAircraftFileName", Ui.Data("data/Trainer.aft"))
                    Dim chart As ChartWBForm = Nothing
