@@ -29,6 +29,14 @@ Partial Public Class SplashScreenForm
             Me.Close()
         End If
     End Sub
+
+    ''' <summary>
+    ''' A splash closed by a click stops counting too, so that no later tick closes the hidden form,
+    ''' which is then not shown modally and would be disposed before About shows it again.
+    ''' </summary>
+    Private Sub SplashScreen_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        Timer_Close.Enabled = False
+    End Sub
 #End Region 'Timer
 
 #Region " Form load - Build Form"
