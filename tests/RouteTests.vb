@@ -85,7 +85,8 @@ Public Class RouteTests
     <Fact>
     Public Sub SaveRouteWritesTheCalculatedRouteWhichIsNotLoadedAgain()
         Ui.Run(Sub()
-                   Dim program As MainForm = Ui.StartProgram("DefaultAircraftFileName", Ui.Data("data/Trainer.aft"), "DefaultWaypointFileName", Ui.Data("data/Fields.wpt"), "DefaultRouteFileName", Ui.Data("data/Hop.rt2"), "RouteFolder", Ui.Data("data"))
+                   Dim program As MainForm = Ui.StartTrainer()
+                   MainForm.RouteFolder = Ui.Data("data")
                    Dim savedRoute As String = Ui.Data("data") & "\Hop-GAviator.rt2"
                    Try
                        Ui.Press(program.Button_CalculateRoute)
