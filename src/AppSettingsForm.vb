@@ -104,6 +104,7 @@ Public Class AppSettingsForm
             If (FileSelectorForm1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
                 Me.TextBox_OziFolder.Text = FileSelectorForm1.FileNameSelected
             End If
+            FileSelectorForm1.Dispose()
         Catch ex As Exception
             ' The cursor is reset before the exception text is shown, in case it was left changed
             ' when the error occurred.
@@ -127,6 +128,7 @@ Public Class AppSettingsForm
             If (FileSelectorForm1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
                 Me.TextBox_RouteFolder.Text = FileSelectorForm1.FileNameSelected
             End If
+            FileSelectorForm1.Dispose()
         Catch ex As Exception
             Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
             MsgBox(ex.ToString)
@@ -156,6 +158,7 @@ Public Class AppSettingsForm
             If (FileSelectorForm1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
                 Me.TextBox_WaypointFolder.Text = FileSelectorForm1.FileNameSelected
             End If
+            FileSelectorForm1.Dispose()
         Catch ex As Exception
             Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
             MsgBox(ex.ToString)
@@ -189,6 +192,7 @@ Public Class AppSettingsForm
             If (FileSelectorForm1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
                 Me.TextBox_AircraftFolder.Text = FileSelectorForm1.FileNameSelected
             End If
+            FileSelectorForm1.Dispose()
         Catch ex As Exception
             Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
             MsgBox(ex.ToString)
@@ -217,6 +221,7 @@ Public Class AppSettingsForm
             If (FileSelectorForm1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
                 Me.TextBox_DefaultRouteFileName.Text = FileSelectorForm1.FileNameSelected
             End If
+            FileSelectorForm1.Dispose()
         Catch ex As Exception
             Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
             MsgBox(ex.ToString)
@@ -239,6 +244,7 @@ Public Class AppSettingsForm
             If (FileSelectorForm1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
                 Me.TextBox_DefaultWaypointFileName.Text = FileSelectorForm1.FileNameSelected
             End If
+            FileSelectorForm1.Dispose()
         Catch ex As Exception
             Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
             MsgBox(ex.ToString)
@@ -261,6 +267,7 @@ Public Class AppSettingsForm
             If (FileSelectorForm1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
                 Me.TextBox_DefaultAircraftFileName.Text = FileSelectorForm1.FileNameSelected
             End If
+            FileSelectorForm1.Dispose()
         Catch ex As Exception
             Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
             MsgBox(ex.ToString)
@@ -281,6 +288,7 @@ Public Class AppSettingsForm
             ' Shown modally, so this dialog waits until the loaded-files view is closed.
             Dim actualLoadedFilesForm As New AppLoadedFilesForm
             actualLoadedFilesForm.ShowDialog()
+            actualLoadedFilesForm.Dispose()
         Catch ex As Exception
             Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
             MsgBox(ex.ToString)

@@ -464,6 +464,8 @@ Public Class CalculatorForm
                 Me.TextBox_ValueIn.BackColor = MainForm.ColorElements_InputFieldsBack
             Catch ex As System.FormatException
                 Me.TextBox_ValueIn.BackColor = MainForm.ColorElements_InputFieldsErrorBack
+            Catch ex As System.OverflowException
+                Me.TextBox_ValueIn.BackColor = MainForm.ColorElements_InputFieldsErrorBack
             End Try
             ' Raises SelectedIndexChanged, which resets the output through the "Please select!"
             ' branch.
@@ -485,6 +487,8 @@ Public Class CalculatorForm
             End If
         Catch ex As System.FormatException
             Me.Label_Calculator_Elevation.BackColor = MainForm.ColorElements_InputFieldsErrorBack
+        Catch ex As System.OverflowException
+            Me.Label_Calculator_Elevation.BackColor = MainForm.ColorElements_InputFieldsErrorBack
         End Try
         CalculateAltitudes()
     End Sub
@@ -498,6 +502,8 @@ Public Class CalculatorForm
             End If
         Catch ex As System.FormatException
             Me.TextBox_Calculator_QNH.BackColor = MainForm.ColorElements_InputFieldsErrorBack
+        Catch ex As System.OverflowException
+            Me.TextBox_Calculator_QNH.BackColor = MainForm.ColorElements_InputFieldsErrorBack
         End Try
         CalculateAltitudes()
     End Sub
@@ -510,6 +516,8 @@ Public Class CalculatorForm
                 Me.TextBox_Calculator_Temp.BackColor = MainForm.ColorElements_InputFieldsBack
             End If
         Catch ex As System.FormatException
+            Me.TextBox_Calculator_Temp.BackColor = MainForm.ColorElements_InputFieldsErrorBack
+        Catch ex As System.OverflowException
             Me.TextBox_Calculator_Temp.BackColor = MainForm.ColorElements_InputFieldsErrorBack
         End Try
         CalculateAltitudes()
@@ -547,6 +555,8 @@ Public Class CalculatorForm
             End If
         Catch ex As System.FormatException
             Me.TextBox_Calculator_IAS.BackColor = MainForm.ColorElements_InputFieldsErrorBack
+        Catch ex As System.OverflowException
+            Me.TextBox_Calculator_IAS.BackColor = MainForm.ColorElements_InputFieldsErrorBack
         End Try
         CalculateTAS()
     End Sub
@@ -559,6 +569,8 @@ Public Class CalculatorForm
                 Me.TextBox_Calculator_Alt.BackColor = MainForm.ColorElements_InputFieldsBack
             End If
         Catch ex As System.FormatException
+            Me.TextBox_Calculator_Alt.BackColor = MainForm.ColorElements_InputFieldsErrorBack
+        Catch ex As System.OverflowException
             Me.TextBox_Calculator_Alt.BackColor = MainForm.ColorElements_InputFieldsErrorBack
         End Try
         CalculateTAS()

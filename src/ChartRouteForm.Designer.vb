@@ -7,6 +7,7 @@ Partial Class ChartRouteForm
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If
+            chart.Dispose()
         End If
         MyBase.Dispose(disposing)
     End Sub

@@ -146,11 +146,13 @@ Public Class ChartRouteForm
         ' the offset is 2, the axis runs from -2 to 32, and stepX is 219 / 34, about 6.4 px per
         ' NM.
         offsetX = diffX / 15
+        ' If every row has the same x value, the span is zero, so it is padded by 1 on each side
+        ' to keep stepX finite.
+        If diffX = 0 Then offsetX = 1
 
         beginX = minX - offsetX
         endX = maxX + offsetX
 
-        ' If every row has the same x value, the span is zero and stepX becomes infinite.
         stepX = Width / (endX - beginX)
 
         Dim diffY As Double
@@ -162,6 +164,7 @@ Public Class ChartRouteForm
         diffY = maxY - minY
 
         offsetY = diffY / 15
+        If diffY = 0 Then offsetY = 1
 
         beginY = minY - offsetY
         endY = maxY + offsetY

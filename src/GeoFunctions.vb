@@ -79,7 +79,7 @@ Friend Module GeoFunctions
 	End Function
 
 	Public Function BackTrackCourse(ByVal TC As Double) As Double
-		If TC > 179 Then
+		If TC >= 180 Then
 			BackTrackCourse = TC - 180
 		Else
 			BackTrackCourse = TC + 180
@@ -307,6 +307,11 @@ Friend Module GeoFunctions
 
 			' Get fraction and generate minutes
 			fraction = System.Math.Round((GeoDec - digits_before_point) * 60, 2)
+			' Minutes that round up to 60 carry into the next degree.
+			If fraction = 60 Then
+				digits_before_point = digits_before_point + 1
+				fraction = 0
+			End If
 
 			' Add leading 0 if fraction < 10
 			If fraction < 10 Then
@@ -326,7 +331,7 @@ Friend Module GeoFunctions
 				If nr_zeros_fraction = 2 And i = 0 Then
 					' The separator added here comes from the device culture, but CStr above uses
 					' the current culture.
-					fraction_str = fraction_str & MainForm.cultureInfoDevice.NumberFormat.CurrencyDecimalSeparator
+					fraction_str = fraction_str & MainForm.cultureInfoDevice.NumberFormat.NumberDecimalSeparator
 				Else
 					fraction_str = fraction_str & "0"
 				End If

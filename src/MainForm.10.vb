@@ -78,16 +78,16 @@ Partial Public Class MainForm
                 ' The file keeps the current route's base name in the chosen folder. For example,
                 ' Trip.rte becomes Trip-GAviator.rt2.
                 Dim savename As String = dlg.FileNameSelected & "\" & System.IO.Path.GetFileNameWithoutExtension(ActualRouteFileName) & "-GAviator.rt2"
-                SaveRouteFile(savename)
-                MsgBox("Route saved as " & vbNewLine & savename)
+                If SaveRouteFile(savename) Then MsgBox("Route saved as " & vbNewLine & savename)
             End If
+            dlg.Dispose()
         Catch ex As Exception
             Cursor.Current = Cursors.Default
             MsgBox(ex.ToString)
         End Try
     End Sub
 
-    Private Sub SaveRouteFile(ByVal routeFileName As String)
+    Private Function SaveRouteFile(ByVal routeFileName As String) As Boolean
         'http://www.oziexplorer3.com/eng/help/rte_format.html
         ' H1,OziExplorer Route_2 File Version 1.0
         ' H2,Map Datum
@@ -95,14 +95,15 @@ Partial Public Class MainForm
         'get route
         Dim SR As StreamWriter = File.CreateText(routeFileName)
         ' CreateText runs before this Try, so a failure to open the file is caught by the caller's
-        ' handler. Both paths below close the writer so the file is not left locked.
+        ' handler. Both paths below close the writer so the file is not left locked, and only a
+        ' complete write returns True.
         Try
             Cursor.Current = Cursors.WaitCursor
             Dim tableR As DataTable = CType(Me.DataGridRoute.DataSource, DataTable)
             If tableR Is Nothing Then
                 MsgBox("No Route loaded!") 'no waypoints loaded
-            ElseIf tableR.Rows(1) Is Nothing Then
-                MsgBox("No correct Route loaded!") 'if no rows in table then check if row(1) exists
+            ElseIf tableR.Rows.Count < 2 Then
+                MsgBox("No correct Route loaded!") 'fewer than two rows in table
             Else
                 'prepare the rt2 file
                 SR.WriteLine("H1,OziExplorer CE Route2 File Version 1.0")
@@ -154,16 +155,18 @@ Partial Public Class MainForm
                     ' fields.
                     SR.WriteLine("W," & wp & "," & Replace(CStr(GeoFunctions.ConvertGeoMinInGeoDec(tableR.Rows(i)("Lat"))), ",", ".") & "," & Replace(CStr(GeoFunctions.ConvertGeoMinInGeoDec(tableR.Rows(i)("Long"))), ",", ".") & "," & CInt(ic))
                 Next
+                SaveRouteFile = True
             End If
 
             SR.Close()
             Cursor.Current = Cursors.Default
         Catch ex As Exception
             SR.Close()
+            SaveRouteFile = False
             Cursor.Current = Cursors.Default
             MsgBox(ex.ToString)
         End Try
-    End Sub
+    End Function
 
     Private Sub Button_ShowChart_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_ShowChart.Click
         Try
@@ -194,6 +197,7 @@ Partial Public Class MainForm
             newChartForm.labelY = "Weight (" & Units_Weight & ")"
             newChartForm.labelX = "Moment (" & Units_Arm & ")"
             newChartForm.ShowDialog()
+            newChartForm.Dispose()
         Catch ex As Exception
             Cursor.Current = Cursors.Default
             MsgBox(ex.ToString)
@@ -225,6 +229,7 @@ Partial Public Class MainForm
                 newChartForm.waypoints = waypoints
             End If
             newChartForm.ShowDialog()
+            newChartForm.Dispose()
         Catch ex As Exception
             Cursor.Current = Cursors.Default
             MsgBox(ex.ToString)

@@ -297,6 +297,7 @@ Inherits System.Windows.Forms.Form
             Else : Label_Starting_Elevation.BackColor = ColorElements_InputFieldsBack
             End If
         Catch ex As FormatException : Label_Starting_Elevation.BackColor = ColorElements_InputFieldsErrorBack
+        Catch ex As OverflowException : Label_Starting_Elevation.BackColor = ColorElements_InputFieldsErrorBack
         End Try
         ' Out-of-range or unparsable input is only coloured; the recalculation still runs with it.
         CalculateStarting()
@@ -309,6 +310,7 @@ Inherits System.Windows.Forms.Form
             Else : TextBox_Starting_QNH.BackColor = ColorElements_InputFieldsBack
             End If
         Catch ex As FormatException : TextBox_Starting_QNH.BackColor = ColorElements_InputFieldsErrorBack
+        Catch ex As OverflowException : TextBox_Starting_QNH.BackColor = ColorElements_InputFieldsErrorBack
         End Try
         CalculateStarting()
     End Sub
@@ -320,6 +322,7 @@ Inherits System.Windows.Forms.Form
             Else : TextBox_Starting_Temp.BackColor = ColorElements_InputFieldsBack
             End If
         Catch ex As FormatException : TextBox_Starting_Temp.BackColor = ColorElements_InputFieldsErrorBack
+        Catch ex As OverflowException : TextBox_Starting_Temp.BackColor = ColorElements_InputFieldsErrorBack
         End Try
         CalculateStarting()
     End Sub
@@ -344,6 +347,7 @@ Inherits System.Windows.Forms.Form
             Else : TextBox_Starting_Available_TakeOffDistance.BackColor = ColorElements_InputFieldsBack
             End If
         Catch ex As FormatException : TextBox_Starting_Available_TakeOffDistance.BackColor = ColorElements_InputFieldsErrorBack
+        Catch ex As OverflowException : TextBox_Starting_Available_TakeOffDistance.BackColor = ColorElements_InputFieldsErrorBack
         End Try
         CalculateStarting()
     End Sub
@@ -354,6 +358,7 @@ Inherits System.Windows.Forms.Form
             Else : TextBox_Starting_Available_TakeOffGroundRollDistance.BackColor = ColorElements_InputFieldsBack
             End If
         Catch ex As FormatException : TextBox_Starting_Available_TakeOffGroundRollDistance.BackColor = ColorElements_InputFieldsErrorBack
+        Catch ex As OverflowException : TextBox_Starting_Available_TakeOffGroundRollDistance.BackColor = ColorElements_InputFieldsErrorBack
         End Try
         CalculateStarting()
     End Sub

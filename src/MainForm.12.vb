@@ -419,6 +419,8 @@ Partial Public Class MainForm
             End If
         Catch ex As FormatException
             Label_Landing_Elevation.BackColor = ColorElements_InputFieldsErrorBack
+        Catch ex As OverflowException
+            Label_Landing_Elevation.BackColor = ColorElements_InputFieldsErrorBack
         End Try
         CalculateLanding()
     End Sub
@@ -432,6 +434,8 @@ Partial Public Class MainForm
             End If
         Catch ex As FormatException
             TextBox_Landing_QNH.BackColor = ColorElements_InputFieldsErrorBack
+        Catch ex As OverflowException
+            TextBox_Landing_QNH.BackColor = ColorElements_InputFieldsErrorBack
         End Try
         CalculateLanding()
     End Sub
@@ -443,6 +447,8 @@ Partial Public Class MainForm
                 TextBox_Landing_Temp.BackColor = ColorElements_InputFieldsBack
             End If
         Catch ex As FormatException
+            TextBox_Landing_Temp.BackColor = ColorElements_InputFieldsErrorBack
+        Catch ex As OverflowException
             TextBox_Landing_Temp.BackColor = ColorElements_InputFieldsErrorBack
         End Try
         CalculateLanding()
@@ -472,6 +478,8 @@ Partial Public Class MainForm
             End If
         Catch ex As FormatException
             TextBox_Landing_Available_LandingDistance.BackColor = ColorElements_InputFieldsErrorBack
+        Catch ex As OverflowException
+            TextBox_Landing_Available_LandingDistance.BackColor = ColorElements_InputFieldsErrorBack
         End Try
         CalculateLanding()
     End Sub
@@ -483,6 +491,8 @@ Partial Public Class MainForm
                 TextBox_Landing_Available_LandingGroundRollDistance.BackColor = ColorElements_InputFieldsBack
             End If
         Catch ex As FormatException
+            TextBox_Landing_Available_LandingGroundRollDistance.BackColor = ColorElements_InputFieldsErrorBack
+        Catch ex As OverflowException
             TextBox_Landing_Available_LandingGroundRollDistance.BackColor = ColorElements_InputFieldsErrorBack
         End Try
         CalculateLanding()
@@ -560,6 +570,8 @@ Partial Public Class MainForm
                 End If
 
             Catch ex As FormatException
+                TextBox_ALTELEV.BackColor = Me.ColorElements_InputFieldsErrorBack
+            Catch ex As OverflowException
                 TextBox_ALTELEV.BackColor = Me.ColorElements_InputFieldsErrorBack
             End Try
         End If

@@ -45,6 +45,8 @@ Partial Public Class MainForm
         Catch err As System.FormatException
             'Eatup non numeric entries.
             TextBox_WD.BackColor = ColorElements_InputFieldsErrorBack
+        Catch err As System.OverflowException
+            TextBox_WD.BackColor = ColorElements_InputFieldsErrorBack
         End Try
     End Sub
 
@@ -66,6 +68,8 @@ Partial Public Class MainForm
         Catch err As System.FormatException
             'Eatup non numeric entries.
             TextBox_WV.BackColor = ColorElements_InputFieldsErrorBack
+        Catch err As System.OverflowException
+            TextBox_WV.BackColor = ColorElements_InputFieldsErrorBack
         End Try
     End Sub
 #End Region 'TrueAirSpeed_WindForm
@@ -79,6 +83,7 @@ Partial Public Class MainForm
             Dim f As FuelSummaryForm = New FuelSummaryForm
 
             f.ShowDialog()
+            f.Dispose()
 
             ' The handler reads neither argument, so Nothing is passed for both. Two toggles leave
             ' the button caption as it was before the dialog. If the summary was in use, the first

@@ -83,10 +83,10 @@ Partial Public Class MainForm
             Me.ComboBox_AlternateAirport.Items.Add("Route not calculated yet!")
             Me.ComboBox_AlternateAirport.SelectedIndex = 0
 
-            ' Uses the device's currency decimal separator, so this shows "0.0" or "0,0" depending
+            ' Uses the device's number decimal separator, so this shows "0.0" or "0,0" depending
             ' on device settings.
-            Me.TextBox_Starting_Slope.Text = CStr(0) & cultureInfoDevice.NumberFormat.CurrencyDecimalSeparator & CStr(0)
-            Me.TextBox_Landing_Slope.Text = CStr(0) & cultureInfoDevice.NumberFormat.CurrencyDecimalSeparator & CStr(0)
+            Me.TextBox_Starting_Slope.Text = CStr(0) & cultureInfoDevice.NumberFormat.NumberDecimalSeparator & CStr(0)
+            Me.TextBox_Landing_Slope.Text = CStr(0) & cultureInfoDevice.NumberFormat.NumberDecimalSeparator & CStr(0)
 
 
             'Set backcolor for the marker lines
@@ -480,6 +480,7 @@ Partial Public Class MainForm
         Dim back As String
         Dim i As Integer
         Dim tas As Integer
+        Dim objReader As StreamReader = Nothing
 
         Try
 
@@ -522,7 +523,7 @@ Partial Public Class MainForm
             dtRoute.Columns.Add("ETO", GetType(String))
 
             'Read Route-file and load data into datagrid
-            Dim objReader As New StreamReader(routeFileName, System.Text.Encoding.Default)
+            objReader = New StreamReader(routeFileName, System.Text.Encoding.Default)
             i = 1
             back = ""
             ' Index 0 is the "all" entry, so the waypoint read as number i ends up at combo index
@@ -629,6 +630,7 @@ Partial Public Class MainForm
             Cursor.Current = Cursors.Default
 
         Catch ex As Exception
+            If Not objReader Is Nothing Then objReader.Close()
             Cursor.Current = Cursors.Default
             MsgBox(ex.ToString())
         End Try

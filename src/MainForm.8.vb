@@ -36,6 +36,7 @@ Partial Public Class MainForm
 			If oWaypointSelector.ShowDialog( )  = DialogResult.OK Then
 				LoadWaypointFile(oWaypointSelector.FileNameSelected)
 			End If
+			oWaypointSelector.Dispose()
 
 		Catch ex As Exception
 			Cursor.Current = Cursors.Default
@@ -120,6 +121,7 @@ Partial Public Class MainForm
 			ComboBox_OrderBy.SelectedIndex = 0
 			Cursor.Current = Cursors.Default
 		Catch ex As Exception
+			If Not sr Is Nothing Then sr.Close()
 			Cursor.Current = Cursors.Default
 			Microsoft.VisualBasic.MsgBox(ex.ToString)
 		End Try
@@ -132,6 +134,7 @@ Partial Public Class MainForm
 
 		Dim handle As System.IntPtr
 		Dim rc as Long
+		Dim sr As StreamReader = Nothing
 
 		Try
 			Cursor.Current = Cursors.WaitCursor
@@ -165,7 +168,6 @@ Partial Public Class MainForm
 					Dim actLine As String
 					Dim actDouble As Double
 					Dim nbLigne As integer
-					Dim sr As StreamReader
 					sr = New StreamReader(strFileName,  System.Text.Encoding.Default)
 					nbLigne = 0
 					actDouble = 0
@@ -201,6 +203,7 @@ Partial Public Class MainForm
 				Microsoft.VisualBasic.MsgBox ("OziCE not found or not running!")
 			End If
 		Catch ex As Exception
+			If Not sr Is Nothing Then sr.Close()
 			Cursor.Current = Cursors.Default
 			Microsoft.VisualBasic.MsgBox(ex.ToString)
 		End Try
@@ -335,6 +338,7 @@ Partial Public Class MainForm
 			If oAircraftSelector.ShowDialog( )  = DialogResult.OK Then
 				LoadAircraftFile(oAircraftSelector.FileNameSelected)
 			End If
+			oAircraftSelector.Dispose()
 
 		Catch ex As Exception
 			Cursor.Current = Cursors.Default

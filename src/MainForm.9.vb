@@ -187,14 +187,19 @@ Partial Public Class MainForm
 				WEIGHTBALANCE_MOMENTS_INPUTMOMENTS(i, 2) = GetAircraftSetting(xmlAircraftFile, "Aircraft/WeightBalance/Moments/Moment" & i+1 & "@DefaultWeight")
 				WEIGHTBALANCE_MOMENTS_INPUTMOMENTS(i, 3) = GetAircraftSetting(xmlAircraftFile, "Aircraft/WeightBalance/Moments/Moment" & i+1 & "@MinWeight")
 				WEIGHTBALANCE_MOMENTS_INPUTMOMENTS(i, 4) = GetAircraftSetting(xmlAircraftFile, "Aircraft/WeightBalance/Moments/Moment" & i+1 & "@MaxWeight")
-				' Only five label sets exist, and station 1 is never made visible here. Stations
-				' beyond the fifth are stored in the array but not shown.
+				' Only five label sets exist. Stations beyond the fifth are stored in the array but
+				' not shown.
 				If i = 0 Then
 					Label_Moment1_ShownName.Text =             WEIGHTBALANCE_MOMENTS_INPUTMOMENTS(i, 0)
 					Label_Moment1_Arm.Text =               Math.Round(Double.Parse(WEIGHTBALANCE_MOMENTS_INPUTMOMENTS(i, 1), CultureInfoUS), 2)
 					Label_Moment1_Weight.Text =                WEIGHTBALANCE_MOMENTS_INPUTMOMENTS(i, 2)
 					Label_Moment1_Weight_Min.Text =            WEIGHTBALANCE_MOMENTS_INPUTMOMENTS(i, 3)
 					Label_Moment1_Weight_Max.Text =            WEIGHTBALANCE_MOMENTS_INPUTMOMENTS(i, 4)
+					Label_Moment1_ShownName.Visible =          True
+					Label_Moment1_Arm.Visible =                True
+					Label_Moment1_Weight.Visible =             True
+					Label_Moment1_Weight_Min.Visible =         True
+					Label_Moment1_Weight_Max.Visible =         True
 				ElseIf i = 1 Then
 					Label_Moment2_ShownName.Text =             WEIGHTBALANCE_MOMENTS_INPUTMOMENTS(i, 0)
 					Label_Moment2_Arm.Text =               Math.Round(Double.Parse(WEIGHTBALANCE_MOMENTS_INPUTMOMENTS(i, 1), CultureInfoUS), 2)

@@ -184,7 +184,7 @@ Partial Public Class MainForm
             CalculateWB()
         Catch ex As Exception
             Cursor.Current = Cursors.Default
-            MsgBox(Err.ToString)
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
@@ -213,7 +213,7 @@ Partial Public Class MainForm
             CalculateWB()
         Catch ex As Exception
             Cursor.Current = Cursors.Default
-            MsgBox(Err.ToString)
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
@@ -441,6 +441,7 @@ Partial Public Class MainForm
             If fsd.ShowDialog = Windows.Forms.DialogResult.OK Then
                 LoadRouteFile(fsd.FileNameSelected)
             End If
+            fsd.Dispose()
 
         Catch ex As Exception
             Cursor.Current = Cursors.Default

@@ -52,7 +52,7 @@ Public Class AircraftAndWaypointTests
                    Ui.SelectFile("Fields.wpt")
                    Ui.Press(program.Button_OpenWaypointFile)
                    Dim waypoints As DataTable = CType(MainForm.DataGridWaypoint.DataSource, DataTable)
-                   Assert.Equal({"BRAVO", "048°30" & MainForm.cultureInfoDevice.NumberFormat.CurrencyDecimalSeparator & "00", "1500", "Bravo field"}, {CStr(waypoints.Rows(1)("WP")), CStr(waypoints.Rows(1)("LAT")), CStr(waypoints.Rows(1)("ELEV")), CStr(waypoints.Rows(1)("REMARK"))})
+                   Assert.Equal({"BRAVO", "048°30" & MainForm.cultureInfoDevice.NumberFormat.NumberDecimalSeparator & "00", "1500", "Bravo field"}, {CStr(waypoints.Rows(1)("WP")), CStr(waypoints.Rows(1)("LAT")), CStr(waypoints.Rows(1)("ELEV")), CStr(waypoints.Rows(1)("REMARK"))})
 
                    program.ComboBox_OrderBy.SelectedIndex = 3
                    Assert.Equal({"ALPHA", "DELTA", "CHARLIE", "BRAVO"}, waypoints.DefaultView.Cast(Of DataRowView).Select(Function(row) CStr(row("WP"))).ToArray())
@@ -71,7 +71,7 @@ Public Class AircraftAndWaypointTests
     Public Sub SortByDistanceFromATypedPosition()
         Ui.Run(Sub()
                    Dim program As MainForm = Ui.StartProgram("DefaultWaypointFileName", Ui.Data("data/Fields.wpt"))
-                   Dim separator As String = MainForm.cultureInfoDevice.NumberFormat.CurrencyDecimalSeparator
+                   Dim separator As String = MainForm.cultureInfoDevice.NumberFormat.NumberDecimalSeparator
                    program.TextBox_ActPos_Lat.Text = "048°30" & separator & "00"
                    program.TextBox_ActPos_Long.Text = "008°30" & separator & "00"
                    Ui.Press(program.Button_SortNextWaypoints)
@@ -93,7 +93,7 @@ Public Class AircraftAndWaypointTests
     Public Sub ASingleWaypointFileIsLoadedInTheOrderShownAndSorted()
         Ui.Run(Sub()
                    Dim program As MainForm = Ui.StartProgram("DefaultWaypointFileName", Ui.Data("data/Fields.wpt"), "WaypointFolder", Ui.Data("data"))
-                   Dim separator As String = MainForm.cultureInfoDevice.NumberFormat.CurrencyDecimalSeparator
+                   Dim separator As String = MainForm.cultureInfoDevice.NumberFormat.NumberDecimalSeparator
                    Ui.SelectFile("One.wpt")
                    Ui.Press(program.Button_OpenWaypointFile)
                    Dim waypoints As DataTable = CType(MainForm.DataGridWaypoint.DataSource, DataTable)

@@ -32,4 +32,17 @@ Public Class PerformanceTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub NumbersTooLongForAnIntegerAreMarkedAsErrors()
+        Ui.Run(Sub()
+                   Dim program As MainForm = Ui.StartTrainer()
+                   Dim fields As TextBox() = {program.TextBox_Landing_QNH, program.TextBox_Landing_Temp, program.TextBox_Landing_Available_LandingDistance, program.TextBox_ALTELEV}
+                   For Each field As TextBox In fields
+                       field.Text = "99999999999"
+                   Next
+                   Assert.All(fields, Sub(field) Assert.Equal(Color.Red, field.BackColor))
+                   Assert.Empty(Ui.Messages)
+               End Sub)
+    End Sub
+
 End Class

@@ -13,7 +13,7 @@ Public Class PositionAndHelpTests
         Ui.Run(Sub()
                    Dim program As MainForm = StartWithOziFile("48.5", "8.25")
                    Ui.Press(program.Button_GetPositionFromOzi)
-                   Dim separator As String = MainForm.cultureInfoDevice.NumberFormat.CurrencyDecimalSeparator
+                   Dim separator As String = MainForm.cultureInfoDevice.NumberFormat.NumberDecimalSeparator
                    Assert.Equal("048°30" & separator & "00", program.TextBox_ActPos_Lat.Text)
                    Assert.Equal("008°15" & separator & "00", program.TextBox_ActPos_Long.Text)
                    Assert.Empty(Ui.Messages)

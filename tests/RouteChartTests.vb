@@ -14,6 +14,14 @@ Public Class RouteChartTests
                    Assert.Equal("->TOC", chartRows(1, 0))
                    Assert.Equal({CStr(route.Rows(1)("DIST_SUM")), "3500", CStr(TimeSpan.Parse(CStr(route.Rows(1)("TIME_LEG"))).TotalMinutes)}, {chartRows(1, 1), chartRows(1, 2), chartRows(1, 3)})
                    Assert.Empty(Ui.Messages)
+
+                   ' A route at one altitude has no span on the altitude axis
+                   program.TextBox_ALTELEV.Text = "500"
+                   Ui.Press(program.Button_SetValues)
+                   Ui.Press(program.Button_CalculateRoute)
+                   Ui.DialogActions.Enqueue(Sub(dialog) CType(dialog, ChartRouteForm).Button_SwitchTimeDistance.PerformClick())
+                   Ui.Press(program.Button_RouteChart)
+                   Assert.Empty(Ui.Messages)
                    program.Dispose()
 
                    program = Ui.StartProgram()

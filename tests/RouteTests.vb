@@ -68,7 +68,7 @@ Public Class RouteTests
                    Ui.Press(program.Button_CalculateRoute)
                    Assert.Equal({"ALPHA", "->TOC", "BRAVO", "->TOD", "CHARLIE"}, Column("WP"))
                    Assert.Equal({"500", "3500", "3500", "3500", "800"}, Column("ALT_ELEV"))
-                   Assert.Equal("048°07" & MainForm.cultureInfoDevice.NumberFormat.CurrencyDecimalSeparator & "00", Column("LAT")(1))
+                   Assert.Equal("048°07" & MainForm.cultureInfoDevice.NumberFormat.NumberDecimalSeparator & "00", Column("LAT")(1))
                    Assert.Equal({"*", CStr(7.0), CStr(23.0), CStr(14.2), CStr(5.7)}, Column("DIST_LEG"))
                    Assert.Equal({"*", CStr(7.0), CStr(30.0), CStr(44.2), CStr(49.9)}, Column("DIST_SUM"))
                    Assert.Equal({"*", "360", "360", "090", "090"}, Column("TC"))
