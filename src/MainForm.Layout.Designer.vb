@@ -3,6 +3,10 @@ Imports System.Drawing.Drawing2D
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
+#Region " Windows Form-Code"
+
+#End Region
+
 #Region " Windows Form-Designer "
     Private Sub InitializeComponent()
         Me.MainMenu = New System.Windows.Forms.MainMenu
