@@ -8,9 +8,9 @@ Imports System.Reflection
 Imports System.Globalization
 Imports System.Security.Permissions
 Imports System.Text
-imports System.Xml
-imports System.Xml.XPath
-imports System.Xml.Serialization
+Imports System.Xml
+Imports System.Xml.XPath
+Imports System.Xml.Serialization
 Imports System.Runtime.InteropServices
 
 Partial Public Class MainForm
@@ -28,12 +28,12 @@ Partial Public Class MainForm
 			oWaypointSelector.ComboBox_FileFilter.Items.Add("OziCE-Waypoints (*.wpt)")
 			oWaypointSelector.showFoldersOnly = False
 			If WaypointFolder = ""
-				oWaypointSelector.InitialFolder = System.IO.path.GetDirectoryName(localAssembly.GetModules( )  (0).FullyQualifiedName)
+				oWaypointSelector.InitialFolder = System.IO.Path.GetDirectoryName(localAssembly.GetModules()(0).FullyQualifiedName)
 			Else
 				oWaypointSelector.InitialFolder = WaypointFolder
 			End If
 
-			If oWaypointSelector.ShowDialog( )  = DialogResult.OK Then
+			If oWaypointSelector.ShowDialog() = DialogResult.OK Then
 				LoadWaypointFile(oWaypointSelector.FileNameSelected)
 			End If
 			oWaypointSelector.Dispose()
@@ -60,7 +60,7 @@ Partial Public Class MainForm
 			' A missing file is reported and the grid and ActualWaypointFileName keep their
 			' previous contents.
 			If Not File.Exists(waypointFileName) Then
-				Microsoft.VisualBasic.MsgBox ("File " & waypointFileName & " does not exist!")
+				Microsoft.VisualBasic.MsgBox("File " & waypointFileName & " does not exist!")
 				Cursor.Current = Cursors.Default
 				Exit Sub
 			End If
@@ -78,7 +78,7 @@ Partial Public Class MainForm
 
 			' Every line read needs at least 15 fields, because index 14 is read; a shorter line
 			' throws, and the whole load stops with the message box.
-			sr = New StreamReader(waypointFileName,  System.Text.Encoding.Default)
+			sr = New StreamReader(waypointFileName, System.Text.Encoding.Default)
 			nbLigne = 1
 			strLigne = sr.ReadLine
 			Do
@@ -88,16 +88,16 @@ Partial Public Class MainForm
 						tabChamps = strLigne.Split(",")
 						' A line with an empty first field, including a blank line, is skipped
 						' without reading further fields.
-						If Trim(tabChamps(0) ).Length > 0 Then
+						If Trim(tabChamps(0)).Length > 0 Then
 							row = oDataTable.NewRow
-							row.Item("ID") = Trim (tabChamps (0) )
-							row.Item("WP") = Trim (tabChamps(1))
+							row.Item("ID") = Trim(tabChamps(0))
+							row.Item("WP") = Trim(tabChamps(1))
 							row.Item("DIST") = 0
 							' Coordinates are parsed with cultureInfoUS, so the file's decimal
 							' point is read the same way on any system locale. They are stored as
 							' degree-minute text and converted back for distance calculations.
-							row.Item("LAT") = GeoFunctions.ConvertGeoDecInGeoMin(Double.Parse (Trim(tabChamps(2)), cultureInfoUS))
-							row.Item("LONG") = GeoFunctions.ConvertGeoDecInGeoMin(Double.Parse (Trim(tabChamps(3)), cultureInfoUS))
+							row.Item("LAT") = GeoFunctions.ConvertGeoDecInGeoMin(Double.Parse(Trim(tabChamps(2)), cultureInfoUS))
+							row.Item("LONG") = GeoFunctions.ConvertGeoDecInGeoMin(Double.Parse(Trim(tabChamps(3)), cultureInfoUS))
 							row.Item("ELEV") = Trim(tabChamps(14))
 							row.Item("REMARK") = Trim(tabChamps(10))
 							oDataTable.Rows.Add(row)
@@ -133,14 +133,14 @@ Partial Public Class MainForm
 		  Handles Button_GetPositionFromOzi.Click
 
 		Dim handle As System.IntPtr
-		Dim rc as Long
+		Dim rc As Long
 		Dim sr As StreamReader = Nothing
 
 		Try
 			Cursor.Current = Cursors.WaitCursor
 
 			If OziFolder = "" Then
-				Microsoft.VisualBasic.MsgBox ("Please set OziCE-Folder first!")
+				Microsoft.VisualBasic.MsgBox("Please set OziCE-Folder first!")
 
 				Dim oAppSettings As AppSettingsForm
 				oAppSettings = New AppSettingsForm
@@ -158,17 +158,17 @@ Partial Public Class MainForm
 				' Only a return value of 1 counts as success; any other value is reported as the
 				' API not working.
 				If rc = 1 Then
-					Dim strFileName as string
+					Dim strFileName As String
 					strFileName = OziFolder & "\apidata2.$$$"
 					If Not System.IO.File.Exists(strFileName) Then
-						Microsoft.VisualBasic.MsgBox ("OziCE-API is not working! File with actual position """ & strFileName & """ does not exist!")
+						Microsoft.VisualBasic.MsgBox("OziCE-API is not working! File with actual position """ & strFileName & """ does not exist!")
 						Cursor.Current = Cursors.Default
 						Exit Sub
 					End If
 					Dim actLine As String
 					Dim actDouble As Double
-					Dim nbLigne As integer
-					sr = New StreamReader(strFileName,  System.Text.Encoding.Default)
+					Dim nbLigne As Integer
+					sr = New StreamReader(strFileName, System.Text.Encoding.Default)
 					nbLigne = 0
 					actDouble = 0
 					Do
@@ -178,29 +178,29 @@ Partial Public Class MainForm
 							nbLigne = nbLigne + 1
 							' Every line must parse as a number, otherwise the exception handler
 							' reports it. A -777 on any line aborts the read.
-							actDouble =  Double.Parse (Trim (actLine), cultureInfoUS)
+							actDouble = Double.Parse(Trim(actLine), cultureInfoUS)
 							If actDouble = -777 Then
-								Microsoft.VisualBasic.MsgBox ("OziCE-GPS not activated!")
+								Microsoft.VisualBasic.MsgBox("OziCE-GPS not activated!")
 								Cursor.Current = Cursors.Default
 								sr.Close()
 								Exit Sub
 							End If
-							if nbLigne = 1 then
+							If nbLigne = 1 Then
 								TextBox_ActPos_Lat.Text = GeoFunctions.ConvertGeoDecInGeoMin(actDouble)
-							elseif nbLigne = 2 then
+							ElseIf nbLigne = 2 Then
 								TextBox_ActPos_Long.Text = GeoFunctions.ConvertGeoDecInGeoMin(actDouble)
-							end if
+							End If
 						End If
 					Loop Until actLine Is Nothing
 					sr.Close()
 					Cursor.Current = Cursors.Default
 				Else
 					Cursor.Current = Cursors.Default
-					Microsoft.VisualBasic.MsgBox ("OziCE-API is not working or OziCE not found or not running!")
+					Microsoft.VisualBasic.MsgBox("OziCE-API is not working or OziCE not found or not running!")
 				End If
 			Else
 				Cursor.Current = Cursors.Default
-				Microsoft.VisualBasic.MsgBox ("OziCE not found or not running!")
+				Microsoft.VisualBasic.MsgBox("OziCE not found or not running!")
 			End If
 		Catch ex As Exception
 			If Not sr Is Nothing Then sr.Close()
@@ -209,7 +209,7 @@ Partial Public Class MainForm
 		End Try
 	End Sub
 
-	private Sub Button_SortNextWaypoints_Click( _
+	Private Sub Button_SortNextWaypoints_Click( _
 		sender As System.Object, e As System.EventArgs) _
 		Handles Button_SortNextWaypoints.Click
 
@@ -220,26 +220,26 @@ Partial Public Class MainForm
 			oTableWaypoint = DataGridWaypoint.DataSource
 
 			If oTableWaypoint Is Nothing Then
-				Microsoft.VisualBasic.MsgBox ("No Waypoints loaded!")
-			elseif oTableWaypoint.Rows.Count = 0 then
-				Microsoft.VisualBasic.MsgBox ("No correct Waypoints loaded!")
-			else
-				if TextBox_ActPos_Lat.Text.Length < 1 or TextBox_ActPos_Long.Text.Length < 1 then
-					Microsoft.VisualBasic.MsgBox ("No correct actual position!")
+				Microsoft.VisualBasic.MsgBox("No Waypoints loaded!")
+			ElseIf oTableWaypoint.Rows.Count = 0 Then
+				Microsoft.VisualBasic.MsgBox("No correct Waypoints loaded!")
+			Else
+				If TextBox_ActPos_Lat.Text.Length < 1 Or TextBox_ActPos_Long.Text.Length < 1 Then
+					Microsoft.VisualBasic.MsgBox("No correct actual position!")
 					Cursor.Current = Cursors.Default
-					return
-				end if
+					Return
+				End If
 
-				Dim actPosLat as double
-				Dim actPosLong as double
+				Dim actPosLat As Double
+				Dim actPosLong As Double
 				actPosLat = GeoFunctions.ConvertGeoMinInGeoDec(TextBox_ActPos_Lat.Text)
 				actPosLong = GeoFunctions.ConvertGeoMinInGeoDec(TextBox_ActPos_Long.Text)
 
 				' If either coordinate converts to exactly 0, DIST keeps its previous values,
 				' which are 0 after a load, yet the order selection still changes below.
-				if not actPosLat = 0 and not actPosLong = 0 then
-					Dim i as integer
-					Dim calcDistance as double
+				If Not actPosLat = 0 And Not actPosLong = 0 Then
+					Dim i As Integer
+					Dim calcDistance As Double
 					For i = 0 To oTableWaypoint.Rows.Count - 1
 						calcDistance = 0
 						calcDistance = GeoFunctions.DistanceBetweenCoordinates(actPosLat, actPosLong, _
@@ -247,9 +247,9 @@ Partial Public Class MainForm
 						' Rounded to one decimal place, e.g. 12.345 becomes 12.3.
 						oTableWaypoint.Rows(i).Item("DIST") = System.Math.Round(calcDistance, 1)
 					Next i
-				end if
+				End If
 				ComboBox_OrderBy.SelectedIndex = 2
-			end if
+			End If
 			Cursor.Current = Cursors.Default
 		Catch ex As Exception
 			Cursor.Current = Cursors.Default
@@ -257,26 +257,26 @@ Partial Public Class MainForm
 		End Try
 	End Sub
 
-	private Sub Button_RouteFormatChange_Click( _
+	Private Sub Button_RouteFormatChange_Click( _
 		sender As System.Object, e As System.EventArgs) _
 		Handles Button_RouteFormatChange.Click
 
 		Try
 			' The button text is the current route format and cycles Min, Set, Max, Min. Any other
 			' text only shows an error.
-			if Button_RouteFormatChange.Text = "Min" then
+			If Button_RouteFormatChange.Text = "Min" Then
 				Button_RouteFormatChange.Text = "Set"
 				Formatting.FormatRouteGrid(DataGridRoute, "Route", "Set")
-			elseif Button_RouteFormatChange.Text = "Set" then
+			ElseIf Button_RouteFormatChange.Text = "Set" Then
 				Button_RouteFormatChange.Text = "Max"
 				Formatting.FormatRouteGrid(DataGridRoute, "Route", "Max")
-			elseif Button_RouteFormatChange.Text = "Max" then
+			ElseIf Button_RouteFormatChange.Text = "Max" Then
 				Button_RouteFormatChange.Text = "Min"
 				Formatting.FormatRouteGrid(DataGridRoute, "Route", "Min")
-			else
+			Else
 				Cursor.Current = Cursors.Default
-				Microsoft.VisualBasic.MsgBox ("Error in Min/Max/Set-Settings!")
-			end if
+				Microsoft.VisualBasic.MsgBox("Error in Min/Max/Set-Settings!")
+			End If
 		Catch ex As Exception
 			Cursor.Current = Cursors.Default
 			Microsoft.VisualBasic.MsgBox(ex.ToString)
@@ -284,22 +284,22 @@ Partial Public Class MainForm
 
 	End Sub
 
-	private Sub Button_WaypointFormatChange_Click( _
+	Private Sub Button_WaypointFormatChange_Click( _
 		sender As System.Object, e As System.EventArgs) _
 		Handles Button_WaypointFormatChange.Click
 
 		Try
 			' The waypoint grid toggles only between Max and Min.
-			if Button_WaypointFormatChange.Text = "Min" then
+			If Button_WaypointFormatChange.Text = "Min" Then
 				Button_WaypointFormatChange.Text = "Max"
 				Formatting.FormatWaypointGrid(DataGridWaypoint, "Waypoints", "Max")
-			elseif Button_WaypointFormatChange.Text = "Max" then
+			ElseIf Button_WaypointFormatChange.Text = "Max" Then
 				Button_WaypointFormatChange.Text = "Min"
 				Formatting.FormatWaypointGrid(DataGridWaypoint, "Waypoints", "Min")
-			else
+			Else
 				Cursor.Current = Cursors.Default
-				Microsoft.VisualBasic.MsgBox ("Error in Min/Max-Settings!")
-			end if
+				Microsoft.VisualBasic.MsgBox("Error in Min/Max-Settings!")
+			End If
 		Catch ex As Exception
 			Cursor.Current = Cursors.Default
 			Microsoft.VisualBasic.MsgBox(ex.ToString)
@@ -307,12 +307,12 @@ Partial Public Class MainForm
 
 	End Sub
 
-	private Sub MenuItem_About_Click( _
+	Private Sub MenuItem_About_Click( _
 		sender As System.Object, e As System.EventArgs) _
 		Handles MenuItem_About.Click
 
 		Try
-			splashScreen.ShowDialog	()
+			splashScreen.ShowDialog()
 		Catch ex As Exception
 			Cursor.Current = Cursors.Default
 			Microsoft.VisualBasic.MsgBox(ex.ToString)
@@ -330,12 +330,12 @@ Partial Public Class MainForm
 			oAircraftSelector.ComboBox_FileFilter.Items.Add("Aircraft files (*.aft)")
 			oAircraftSelector.showFoldersOnly = False
 			If AircraftFolder = ""
-				oAircraftSelector.InitialFolder = System.IO.path.GetDirectoryName(localAssembly.GetModules( )  (0).FullyQualifiedName)
+				oAircraftSelector.InitialFolder = System.IO.Path.GetDirectoryName(localAssembly.GetModules()(0).FullyQualifiedName)
 			Else
 				oAircraftSelector.InitialFolder = AircraftFolder
 			End If
 
-			If oAircraftSelector.ShowDialog( )  = DialogResult.OK Then
+			If oAircraftSelector.ShowDialog() = DialogResult.OK Then
 				LoadAircraftFile(oAircraftSelector.FileNameSelected)
 			End If
 			oAircraftSelector.Dispose()
@@ -346,21 +346,21 @@ Partial Public Class MainForm
 		End Try
 	End Sub
 
-	Private Function GetAircraftSetting(byRef inXmlNode as XmlDocument, key as String) as String
+	Private Function GetAircraftSetting(ByRef inXmlNode As XmlDocument, key As String) As String
 		Try
-			Dim tabSetting as String()
-			Dim nodeName as XmlNode
-			Dim attName as String
-			Dim bAtt as boolean
-			bAtt = false
+			Dim tabSetting As String()
+			Dim nodeName As XmlNode
+			Dim attName As String
+			Dim bAtt As Boolean
+			bAtt = False
 
 			tabSetting = key.Split("/")
 			' An attribute suffix is honoured only for four-part keys. In a three-part key, the
 			' text before "@" is used as the element name and its InnerText is returned.
-			if InStr(tabSetting(tabSetting.Length - 1), "@") Then
+			If InStr(tabSetting(tabSetting.Length - 1), "@") Then
 				Dim tabAtt As String() = Split(tabSetting(tabSetting.Length - 1), "@")
-				tabSetting(tabSetting.Length - 1) = tabAtt (0)
-				attName = tabAtt (1)
+				tabSetting(tabSetting.Length - 1) = tabAtt(0)
+				attName = tabAtt(1)
 				bAtt = True
 			End If
 
@@ -371,12 +371,12 @@ Partial Public Class MainForm
 				Case 3
 					Return Trim(nodeName(tabSetting(1))(tabSetting(2)).InnerText)
 				Case 4
-					if bAtt then
+					If bAtt Then
 						' GetAttribute returns an empty string when the attribute is absent.
-						Return Trim(nodeName(tabSetting(1))(tabSetting(2))(tabSetting(3)).GetAttribute (attName ))
-					else
-						Return Trim(nodeName(tabSetting(1))(tabSetting(2))(tabSetting(3)).InnerText )
-					end if
+						Return Trim(nodeName(tabSetting(1))(tabSetting(2))(tabSetting(3)).GetAttribute(attName))
+					Else
+						Return Trim(nodeName(tabSetting(1))(tabSetting(2))(tabSetting(3)).InnerText)
+					End If
 				Case Else
 					Cursor.Current = Cursors.Default
 					Return "Error!"
