@@ -35,7 +35,7 @@ Partial Class CalculatorForm
     Friend WithEvents TextBox_Calculator_Alt As System.Windows.Forms.TextBox
     Friend WithEvents TextBox_Calculator_QNH As System.Windows.Forms.TextBox
     Friend WithEvents TextBox_Calculator_Temp As System.Windows.Forms.TextBox
-    Friend WithEvents Label_Calculator_Elevation As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Calculator_Elevation As System.Windows.Forms.TextBox
     Friend WithEvents Label_Calculator_Units_Altitude1 As System.Windows.Forms.Label
     Friend WithEvents Label_Calculator_Units_Altitude2 As System.Windows.Forms.Label
     Friend WithEvents Label_Calculator_Units_Altitude3 As System.Windows.Forms.Label
@@ -88,7 +88,7 @@ Partial Class CalculatorForm
         Me.Label52 = New System.Windows.Forms.Label
         Me.Label39 = New System.Windows.Forms.Label
         Me.Label29 = New System.Windows.Forms.Label
-        Me.Label_Calculator_Elevation = New System.Windows.Forms.TextBox
+        Me.TextBox_Calculator_Elevation = New System.Windows.Forms.TextBox
         Me.Label_Calculator_Units_Altitude1 = New System.Windows.Forms.Label
         Me.Label_Calculator_Units_Altitude2 = New System.Windows.Forms.Label
         Me.Label_Calculator_Units_Altitude3 = New System.Windows.Forms.Label
@@ -284,11 +284,11 @@ Partial Class CalculatorForm
         Me.Label29.Text = "Altitude/Elevation:"
         Me.Label29.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'Label_Calculator_Elevation
+        'TextBox_Calculator_Elevation
         '
-        Me.Label_Calculator_Elevation.Location = New System.Drawing.Point(181, 113)
-        Me.Label_Calculator_Elevation.Size = New System.Drawing.Size(35, 21)
-        Me.Label_Calculator_Elevation.Text = "0"
+        Me.TextBox_Calculator_Elevation.Location = New System.Drawing.Point(181, 113)
+        Me.TextBox_Calculator_Elevation.Size = New System.Drawing.Size(35, 21)
+        Me.TextBox_Calculator_Elevation.Text = "0"
         '
         'Label_Calculator_Units_Altitude1
         '
@@ -410,7 +410,7 @@ Partial Class CalculatorForm
         Me.Controls.Add(Me.Label52)
         Me.Controls.Add(Me.Label39)
         Me.Controls.Add(Me.Label29)
-        Me.Controls.Add(Me.Label_Calculator_Elevation)
+        Me.Controls.Add(Me.TextBox_Calculator_Elevation)
         Me.Controls.Add(Me.Label_Calculator_Units_Altitude1)
         Me.Controls.Add(Me.Label_Calculator_Units_Altitude2)
         Me.Controls.Add(Me.Label_Calculator_Units_Altitude3)

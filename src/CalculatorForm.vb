@@ -476,19 +476,19 @@ Public Class CalculatorForm
         End Try
     End Sub
 
-    Private Sub Label_Calculator_Elevation_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label_Calculator_Elevation.TextChanged
+    Private Sub TextBox_Calculator_Elevation_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox_Calculator_Elevation.TextChanged
         Try
             ' Values outside -500 to 9999 only colour the field. The calculation below still runs
             ' with them.
-            If (Integer.Parse(Me.Label_Calculator_Elevation.Text) > 9999 Or (Integer.Parse(Me.Label_Calculator_Elevation.Text) < -500)) Then
-                Me.Label_Calculator_Elevation.BackColor = MainForm.ColorElements_InputFieldsErrorBack
+            If (Integer.Parse(Me.TextBox_Calculator_Elevation.Text) > 9999 Or (Integer.Parse(Me.TextBox_Calculator_Elevation.Text) < -500)) Then
+                Me.TextBox_Calculator_Elevation.BackColor = MainForm.ColorElements_InputFieldsErrorBack
             Else
-                Me.Label_Calculator_Elevation.BackColor = MainForm.ColorElements_InputFieldsBack
+                Me.TextBox_Calculator_Elevation.BackColor = MainForm.ColorElements_InputFieldsBack
             End If
         Catch ex As System.FormatException
-            Me.Label_Calculator_Elevation.BackColor = MainForm.ColorElements_InputFieldsErrorBack
+            Me.TextBox_Calculator_Elevation.BackColor = MainForm.ColorElements_InputFieldsErrorBack
         Catch ex As System.OverflowException
-            Me.Label_Calculator_Elevation.BackColor = MainForm.ColorElements_InputFieldsErrorBack
+            Me.TextBox_Calculator_Elevation.BackColor = MainForm.ColorElements_InputFieldsErrorBack
         End Try
         CalculateAltitudes()
     End Sub
@@ -528,7 +528,7 @@ Public Class CalculatorForm
     ''' </summary>
     Private Sub CalculateAltitudes()
         Try
-            Dim intElev As Integer = Integer.Parse(Me.Label_Calculator_Elevation.Text)
+            Dim intElev As Integer = Integer.Parse(Me.TextBox_Calculator_Elevation.Text)
             Dim intPressureAlt As Integer = 0
             ' Applies 28 ft per hPa relative to 1013. Elevation 1000 with QNH 1003 gives 1000 −
             ' (−10 × 28) = 1280.

@@ -105,25 +105,25 @@ Partial Public Class MainForm
         Me.Label_WeightBalance_Line3 = New System.Windows.Forms.Label
         Me.Label_WeightBalance_Line2 = New System.Windows.Forms.Label
         Me.Label_WeightBalance_Line1 = New System.Windows.Forms.Label
-        Me.Label_Moment5_Weight = New System.Windows.Forms.TextBox
+        Me.TextBox_Moment5_Weight = New System.Windows.Forms.TextBox
         Me.Label_Moment5_Arm = New System.Windows.Forms.Label
         Me.Label_Moment5_Weight_Max = New System.Windows.Forms.Label
         Me.Label_Moment5_Weight_Min = New System.Windows.Forms.Label
-        Me.Label_Moment4_Weight = New System.Windows.Forms.TextBox
+        Me.TextBox_Moment4_Weight = New System.Windows.Forms.TextBox
         Me.Label_Moment4_Arm = New System.Windows.Forms.Label
         Me.Label_Moment4_Weight_Max = New System.Windows.Forms.Label
         Me.Label_Moment4_Weight_Min = New System.Windows.Forms.Label
         Me.Label_WeightSum_Start = New System.Windows.Forms.Label
         Me.Label21 = New System.Windows.Forms.Label
-        Me.Label_Moment3_Weight = New System.Windows.Forms.TextBox
+        Me.TextBox_Moment3_Weight = New System.Windows.Forms.TextBox
         Me.Label_Moment3_Arm = New System.Windows.Forms.Label
         Me.Label_Moment3_Weight_Max = New System.Windows.Forms.Label
         Me.Label_Moment3_Weight_Min = New System.Windows.Forms.Label
-        Me.Label_Moment2_Weight = New System.Windows.Forms.TextBox
+        Me.TextBox_Moment2_Weight = New System.Windows.Forms.TextBox
         Me.Label_Moment2_Arm = New System.Windows.Forms.Label
         Me.Label_Moment2_Weight_Max = New System.Windows.Forms.Label
         Me.Label_Moment2_Weight_Min = New System.Windows.Forms.Label
-        Me.Label_Moment1_Weight = New System.Windows.Forms.TextBox
+        Me.TextBox_Moment1_Weight = New System.Windows.Forms.TextBox
         Me.Label_Moment1_Arm = New System.Windows.Forms.Label
         Me.Label_MomentTank_Arm = New System.Windows.Forms.Label
         Me.Label_Moment1_Weight_Max = New System.Windows.Forms.Label
@@ -195,7 +195,7 @@ Partial Public Class MainForm
         Me.TextBox_Starting_Slope = New System.Windows.Forms.TextBox
         Me.Label46 = New System.Windows.Forms.Label
         Me.CheckBox_Starting_Gras_Damaged = New System.Windows.Forms.CheckBox
-        Me.Label_Starting_Elevation = New System.Windows.Forms.TextBox
+        Me.TextBox_Starting_Elevation = New System.Windows.Forms.TextBox
         Me.Label32 = New System.Windows.Forms.Label
         Me.Label_Starting_Units_RunwayDistances = New System.Windows.Forms.Label
         Me.Label_Starting_Units_Altitude1 = New System.Windows.Forms.Label
@@ -241,7 +241,7 @@ Partial Public Class MainForm
         Me.TextBox_Landing_Slope = New System.Windows.Forms.TextBox
         Me.Label65 = New System.Windows.Forms.Label
         Me.CheckBox_Landing_Gras_Damaged = New System.Windows.Forms.CheckBox
-        Me.Label_Landing_Elevation = New System.Windows.Forms.TextBox
+        Me.TextBox_Landing_Elevation = New System.Windows.Forms.TextBox
         Me.Label66 = New System.Windows.Forms.Label
         Me.Label_Landing_Units_RunwayDistances = New System.Windows.Forms.Label
         Me.Label_Landing_Units_Altitude1 = New System.Windows.Forms.Label
@@ -932,25 +932,25 @@ Partial Public Class MainForm
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_WeightBalance_Line3)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_WeightBalance_Line2)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_WeightBalance_Line1)
-        Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment5_Weight)
+        Me.TabPage_WeightBalance.Controls.Add(Me.TextBox_Moment5_Weight)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment5_Arm)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment5_Weight_Max)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment5_Weight_Min)
-        Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment4_Weight)
+        Me.TabPage_WeightBalance.Controls.Add(Me.TextBox_Moment4_Weight)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment4_Arm)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment4_Weight_Max)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment4_Weight_Min)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_WeightSum_Start)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label21)
-        Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment3_Weight)
+        Me.TabPage_WeightBalance.Controls.Add(Me.TextBox_Moment3_Weight)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment3_Arm)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment3_Weight_Max)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment3_Weight_Min)
-        Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment2_Weight)
+        Me.TabPage_WeightBalance.Controls.Add(Me.TextBox_Moment2_Weight)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment2_Arm)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment2_Weight_Max)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment2_Weight_Min)
-        Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment1_Weight)
+        Me.TabPage_WeightBalance.Controls.Add(Me.TextBox_Moment1_Weight)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment1_Arm)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_MomentTank_Arm)
         Me.TabPage_WeightBalance.Controls.Add(Me.Label_Moment1_Weight_Max)
@@ -1024,12 +1024,12 @@ Partial Public Class MainForm
         Me.Label_WeightBalance_Line1.Location = New System.Drawing.Point(0, 177)
         Me.Label_WeightBalance_Line1.Size = New System.Drawing.Size(250, 1)
         '
-        'Label_Moment5_Weight
+        'TextBox_Moment5_Weight
         '
-        Me.Label_Moment5_Weight.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.Label_Moment5_Weight.Location = New System.Drawing.Point(85, 150)
-        Me.Label_Moment5_Weight.Size = New System.Drawing.Size(35, 20)
-        Me.Label_Moment5_Weight.Text = "0"
+        Me.TextBox_Moment5_Weight.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
+        Me.TextBox_Moment5_Weight.Location = New System.Drawing.Point(85, 150)
+        Me.TextBox_Moment5_Weight.Size = New System.Drawing.Size(35, 20)
+        Me.TextBox_Moment5_Weight.Text = "0"
         '
         'Label_Moment5_Arm
         '
@@ -1055,12 +1055,12 @@ Partial Public Class MainForm
         Me.Label_Moment5_Weight_Min.Text = "0"
         Me.Label_Moment5_Weight_Min.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'Label_Moment4_Weight
+        'TextBox_Moment4_Weight
         '
-        Me.Label_Moment4_Weight.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.Label_Moment4_Weight.Location = New System.Drawing.Point(85, 131)
-        Me.Label_Moment4_Weight.Size = New System.Drawing.Size(35, 20)
-        Me.Label_Moment4_Weight.Text = "0"
+        Me.TextBox_Moment4_Weight.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
+        Me.TextBox_Moment4_Weight.Location = New System.Drawing.Point(85, 131)
+        Me.TextBox_Moment4_Weight.Size = New System.Drawing.Size(35, 20)
+        Me.TextBox_Moment4_Weight.Text = "0"
         '
         'Label_Moment4_Arm
         '
@@ -1102,12 +1102,12 @@ Partial Public Class MainForm
         Me.Label21.Size = New System.Drawing.Size(75, 15)
         Me.Label21.Text = "STARTING:"
         '
-        'Label_Moment3_Weight
+        'TextBox_Moment3_Weight
         '
-        Me.Label_Moment3_Weight.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.Label_Moment3_Weight.Location = New System.Drawing.Point(85, 112)
-        Me.Label_Moment3_Weight.Size = New System.Drawing.Size(35, 20)
-        Me.Label_Moment3_Weight.Text = "0"
+        Me.TextBox_Moment3_Weight.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
+        Me.TextBox_Moment3_Weight.Location = New System.Drawing.Point(85, 112)
+        Me.TextBox_Moment3_Weight.Size = New System.Drawing.Size(35, 20)
+        Me.TextBox_Moment3_Weight.Text = "0"
         '
         'Label_Moment3_Arm
         '
@@ -1133,12 +1133,12 @@ Partial Public Class MainForm
         Me.Label_Moment3_Weight_Min.Text = "0"
         Me.Label_Moment3_Weight_Min.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'Label_Moment2_Weight
+        'TextBox_Moment2_Weight
         '
-        Me.Label_Moment2_Weight.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.Label_Moment2_Weight.Location = New System.Drawing.Point(85, 93)
-        Me.Label_Moment2_Weight.Size = New System.Drawing.Size(35, 20)
-        Me.Label_Moment2_Weight.Text = "0"
+        Me.TextBox_Moment2_Weight.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
+        Me.TextBox_Moment2_Weight.Location = New System.Drawing.Point(85, 93)
+        Me.TextBox_Moment2_Weight.Size = New System.Drawing.Size(35, 20)
+        Me.TextBox_Moment2_Weight.Text = "0"
         '
         'Label_Moment2_Arm
         '
@@ -1164,12 +1164,12 @@ Partial Public Class MainForm
         Me.Label_Moment2_Weight_Min.Text = "0"
         Me.Label_Moment2_Weight_Min.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'Label_Moment1_Weight
+        'TextBox_Moment1_Weight
         '
-        Me.Label_Moment1_Weight.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
-        Me.Label_Moment1_Weight.Location = New System.Drawing.Point(85, 74)
-        Me.Label_Moment1_Weight.Size = New System.Drawing.Size(35, 20)
-        Me.Label_Moment1_Weight.Text = "0"
+        Me.TextBox_Moment1_Weight.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular)
+        Me.TextBox_Moment1_Weight.Location = New System.Drawing.Point(85, 74)
+        Me.TextBox_Moment1_Weight.Size = New System.Drawing.Size(35, 20)
+        Me.TextBox_Moment1_Weight.Text = "0"
         '
         'Label_Moment1_Arm
         '
@@ -1464,7 +1464,7 @@ Partial Public Class MainForm
         Me.TabPage_Starting.Controls.Add(Me.TextBox_Starting_Slope)
         Me.TabPage_Starting.Controls.Add(Me.Label46)
         Me.TabPage_Starting.Controls.Add(Me.CheckBox_Starting_Gras_Damaged)
-        Me.TabPage_Starting.Controls.Add(Me.Label_Starting_Elevation)
+        Me.TabPage_Starting.Controls.Add(Me.TextBox_Starting_Elevation)
         Me.TabPage_Starting.Controls.Add(Me.Label32)
         Me.TabPage_Starting.Controls.Add(Me.Label_Starting_Units_RunwayDistances)
         Me.TabPage_Starting.Controls.Add(Me.Label_Starting_Units_Altitude1)
@@ -1737,11 +1737,11 @@ Partial Public Class MainForm
         Me.CheckBox_Starting_Gras_Damaged.Size = New System.Drawing.Size(76, 18)
         Me.CheckBox_Starting_Gras_Damaged.Text = "Damaged"
         '
-        'Label_Starting_Elevation
+        'TextBox_Starting_Elevation
         '
-        Me.Label_Starting_Elevation.Location = New System.Drawing.Point(180, 3)
-        Me.Label_Starting_Elevation.Size = New System.Drawing.Size(35, 20)
-        Me.Label_Starting_Elevation.Text = "0"
+        Me.TextBox_Starting_Elevation.Location = New System.Drawing.Point(180, 3)
+        Me.TextBox_Starting_Elevation.Size = New System.Drawing.Size(35, 20)
+        Me.TextBox_Starting_Elevation.Text = "0"
         '
         'Label32
         '
@@ -1842,7 +1842,7 @@ Partial Public Class MainForm
         Me.TabPage_Landing.Controls.Add(Me.TextBox_Landing_Slope)
         Me.TabPage_Landing.Controls.Add(Me.Label65)
         Me.TabPage_Landing.Controls.Add(Me.CheckBox_Landing_Gras_Damaged)
-        Me.TabPage_Landing.Controls.Add(Me.Label_Landing_Elevation)
+        Me.TabPage_Landing.Controls.Add(Me.TextBox_Landing_Elevation)
         Me.TabPage_Landing.Controls.Add(Me.Label66)
         Me.TabPage_Landing.Controls.Add(Me.Label_Landing_Units_RunwayDistances)
         Me.TabPage_Landing.Controls.Add(Me.Label_Landing_Units_Altitude1)
@@ -2115,11 +2115,11 @@ Partial Public Class MainForm
         Me.CheckBox_Landing_Gras_Damaged.Size = New System.Drawing.Size(76, 18)
         Me.CheckBox_Landing_Gras_Damaged.Text = "Damaged"
         '
-        'Label_Landing_Elevation
+        'TextBox_Landing_Elevation
         '
-        Me.Label_Landing_Elevation.Location = New System.Drawing.Point(180, 3)
-        Me.Label_Landing_Elevation.Size = New System.Drawing.Size(35, 20)
-        Me.Label_Landing_Elevation.Text = "0"
+        Me.TextBox_Landing_Elevation.Location = New System.Drawing.Point(180, 3)
+        Me.TextBox_Landing_Elevation.Size = New System.Drawing.Size(35, 20)
+        Me.TextBox_Landing_Elevation.Text = "0"
         '
         'Label66
         '

@@ -20,7 +20,7 @@ Partial Public Class MainForm
             ' *************************
             ' *** Pressure Altitude ***
             ' *************************
-            Dim l_ElevationValue As Integer = Integer.Parse(Label_Starting_Elevation.Text)
+            Dim l_ElevationValue As Integer = Integer.Parse(TextBox_Starting_Elevation.Text)
             Dim l_PressureAltValue As Integer = 0
 
             ' Pressure altitude moves 28 for each unit of QNH away from 1013. Elevation 1500 with
@@ -203,7 +203,7 @@ Partial Public Class MainForm
             ' *************************
             ' *** Pressure Altitude ***
             ' *************************
-            Dim l_ElevationValue As Integer = Integer.Parse(Label_Landing_Elevation.Text)
+            Dim l_ElevationValue As Integer = Integer.Parse(TextBox_Landing_Elevation.Text)
             Dim l_PressureAltValue As Integer = 0
 
             l_PressureAltValue = Convert.ToInt32(System.Math.Round((l_ElevationValue - (Integer.Parse(TextBox_Landing_QNH.Text) - 1013) * 28), 0))
@@ -410,17 +410,17 @@ Partial Public Class MainForm
     ''' out-of-range ones. Non-numeric text gets the error colour, and the calculation then stops
     ''' silently at the parse.
     ''' </summary>
-    Private Sub Label_Landing_Elevation_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label_Landing_Elevation.TextChanged
+    Private Sub TextBox_Landing_Elevation_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox_Landing_Elevation.TextChanged
         Try
-            If Integer.Parse(Label_Landing_Elevation.Text) > 9999 Or Integer.Parse(Label_Landing_Elevation.Text) < -500 Then
-                Label_Landing_Elevation.BackColor = ColorElements_InputFieldsErrorBack
+            If Integer.Parse(TextBox_Landing_Elevation.Text) > 9999 Or Integer.Parse(TextBox_Landing_Elevation.Text) < -500 Then
+                TextBox_Landing_Elevation.BackColor = ColorElements_InputFieldsErrorBack
             Else
-                Label_Landing_Elevation.BackColor = ColorElements_InputFieldsBack
+                TextBox_Landing_Elevation.BackColor = ColorElements_InputFieldsBack
             End If
         Catch ex As FormatException
-            Label_Landing_Elevation.BackColor = ColorElements_InputFieldsErrorBack
+            TextBox_Landing_Elevation.BackColor = ColorElements_InputFieldsErrorBack
         Catch ex As OverflowException
-            Label_Landing_Elevation.BackColor = ColorElements_InputFieldsErrorBack
+            TextBox_Landing_Elevation.BackColor = ColorElements_InputFieldsErrorBack
         End Try
         CalculateLanding()
     End Sub
@@ -483,7 +483,7 @@ Partial Public Class MainForm
         End Try
         CalculateLanding()
     End Sub
-    Private Sub TextBox_Landing_Available_LandingGroundRunDistance_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox_Landing_Available_LandingGroundRollDistance.TextChanged
+    Private Sub TextBox_Landing_Available_LandingGroundRollDistance_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox_Landing_Available_LandingGroundRollDistance.TextChanged
         Try
             If Integer.Parse(TextBox_Landing_Available_LandingGroundRollDistance.Text) > 15000 Or Integer.Parse(TextBox_Landing_Available_LandingGroundRollDistance.Text) < 0 Then
                 TextBox_Landing_Available_LandingGroundRollDistance.BackColor = ColorElements_InputFieldsErrorBack

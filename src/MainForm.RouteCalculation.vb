@@ -278,10 +278,10 @@ Partial Public Class MainForm
                 ' destination.
                 Call PopulateNextWaypointsAsAlternate(GeoFunctions.ConvertGeoMinInGeoDec(dt_Route.Rows(i - 1).Item("Lat")), GeoFunctions.ConvertGeoMinInGeoDec(dt_Route.Rows(i - 1).Item("Long")))
 
-                Label_Starting_Elevation.Text = CType(dt_Route.Rows(0).Item("ALT_ELEV"), String)
+                TextBox_Starting_Elevation.Text = CType(dt_Route.Rows(0).Item("ALT_ELEV"), String)
                 Label_Starting_AirportName.Text = CType(dt_Route.Rows(0).Item("WP"), String)
 
-                Label_Landing_Elevation.Text = CType(dt_Route.Rows(i - 1).Item("ALT_ELEV"), String)
+                TextBox_Landing_Elevation.Text = CType(dt_Route.Rows(i - 1).Item("ALT_ELEV"), String)
                 Label_Landing_AirportName.Text = CType(dt_Route.Rows(i - 1).Item("WP"), String)
             End If
 

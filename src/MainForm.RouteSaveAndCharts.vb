@@ -263,19 +263,19 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Any change to a loading weight recalculates weight and balance.
     ''' </summary>
-    Private Sub Label_Moment1_Weight_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label_Moment1_Weight.TextChanged
+    Private Sub TextBox_Moment1_Weight_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox_Moment1_Weight.TextChanged
         CalculateWB()
     End Sub
-    Private Sub Label_Moment2_Weight_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label_Moment2_Weight.TextChanged
+    Private Sub TextBox_Moment2_Weight_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox_Moment2_Weight.TextChanged
         CalculateWB()
     End Sub
-    Private Sub Label_Moment3_Weight_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label_Moment3_Weight.TextChanged
+    Private Sub TextBox_Moment3_Weight_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox_Moment3_Weight.TextChanged
         CalculateWB()
     End Sub
-    Private Sub Label_Moment4_Weight_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label_Moment4_Weight.TextChanged
+    Private Sub TextBox_Moment4_Weight_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox_Moment4_Weight.TextChanged
         CalculateWB()
     End Sub
-    Private Sub Label_Moment5_Weight_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label_Moment5_Weight.TextChanged
+    Private Sub TextBox_Moment5_Weight_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox_Moment5_Weight.TextChanged
         CalculateWB()
     End Sub
 End Class

@@ -461,9 +461,9 @@ Partial Public Class MainForm
             Me.Button_SaveRoute.Enabled = False
 
 
-            Me.Label_Starting_Elevation.Text = "0"
+            Me.TextBox_Starting_Elevation.Text = "0"
             Me.Label_Starting_AirportName.Text = "Start-Airport"
-            Me.Label_Landing_Elevation.Text = "0"
+            Me.TextBox_Landing_Elevation.Text = "0"
             Me.Label_Landing_AirportName.Text = "Landing-Airport"
         Catch ex As Exception
             Cursor.Current = Cursors.Default

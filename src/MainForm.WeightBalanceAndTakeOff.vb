@@ -28,55 +28,55 @@ Inherits System.Windows.Forms.Form
                 ' Or evaluates both sides, so all four values are parsed every time. Text that
                 ' does not parse, in either the station or its limit labels, goes to the catch and
                 ' marks the station and both sums.
-                If Double.Parse(Label_Moment1_Weight.Text) > Double.Parse(Label_Moment1_Weight_Max.Text) Or Double.Parse(Label_Moment1_Weight.Text) < Double.Parse(Label_Moment1_Weight_Min.Text) Then
-                    Label_Moment1_Weight.BackColor = ColorElements_InputFieldsErrorBack
-                Else : Label_Moment1_Weight.BackColor = ColorElements_InputFieldsBack
+                If Double.Parse(TextBox_Moment1_Weight.Text) > Double.Parse(Label_Moment1_Weight_Max.Text) Or Double.Parse(TextBox_Moment1_Weight.Text) < Double.Parse(Label_Moment1_Weight_Min.Text) Then
+                    TextBox_Moment1_Weight.BackColor = ColorElements_InputFieldsErrorBack
+                Else : TextBox_Moment1_Weight.BackColor = ColorElements_InputFieldsBack
                 End If
             Catch ex As FormatException
                 ' Both sums are marked here because they are built from this same unparsable text.
                 ' The sum blocks below recolour them only if their own parse succeeds.
-                Label_Moment1_Weight.BackColor = ColorElements_InputFieldsErrorBack
+                TextBox_Moment1_Weight.BackColor = ColorElements_InputFieldsErrorBack
                 Label_WeightSum_Start.BackColor = ColorElements_InputFieldsErrorBack
                 Label_WeightSum_Landing.BackColor = ColorElements_InputFieldsErrorBack
             End Try
             Try
-                If Double.Parse(Label_Moment2_Weight.Text) > Double.Parse(Label_Moment2_Weight_Max.Text) Or Double.Parse(Label_Moment2_Weight.Text) < Double.Parse(Label_Moment2_Weight_Min.Text) Then
+                If Double.Parse(TextBox_Moment2_Weight.Text) > Double.Parse(Label_Moment2_Weight_Max.Text) Or Double.Parse(TextBox_Moment2_Weight.Text) < Double.Parse(Label_Moment2_Weight_Min.Text) Then
 
-                    Label_Moment2_Weight.BackColor = ColorElements_InputFieldsErrorBack
-                Else : Label_Moment2_Weight.BackColor = ColorElements_InputFieldsBack
+                    TextBox_Moment2_Weight.BackColor = ColorElements_InputFieldsErrorBack
+                Else : TextBox_Moment2_Weight.BackColor = ColorElements_InputFieldsBack
                 End If
             Catch ex As FormatException
-                Label_Moment2_Weight.BackColor = ColorElements_InputFieldsErrorBack
+                TextBox_Moment2_Weight.BackColor = ColorElements_InputFieldsErrorBack
                 Label_WeightSum_Start.BackColor = ColorElements_InputFieldsErrorBack
                 Label_WeightSum_Landing.BackColor = ColorElements_InputFieldsErrorBack
             End Try
             Try
-                If Double.Parse(Label_Moment3_Weight.Text) > Double.Parse(Label_Moment3_Weight_Max.Text) Or Double.Parse(Label_Moment3_Weight.Text) < Double.Parse(Label_Moment3_Weight_Min.Text) Then
-                    Label_Moment3_Weight.BackColor = ColorElements_InputFieldsErrorBack
-                Else : Label_Moment3_Weight.BackColor = ColorElements_InputFieldsBack
+                If Double.Parse(TextBox_Moment3_Weight.Text) > Double.Parse(Label_Moment3_Weight_Max.Text) Or Double.Parse(TextBox_Moment3_Weight.Text) < Double.Parse(Label_Moment3_Weight_Min.Text) Then
+                    TextBox_Moment3_Weight.BackColor = ColorElements_InputFieldsErrorBack
+                Else : TextBox_Moment3_Weight.BackColor = ColorElements_InputFieldsBack
                 End If
             Catch ex As FormatException
-                Label_Moment3_Weight.BackColor = ColorElements_InputFieldsErrorBack
+                TextBox_Moment3_Weight.BackColor = ColorElements_InputFieldsErrorBack
                 Label_WeightSum_Start.BackColor = ColorElements_InputFieldsErrorBack
                 Label_WeightSum_Landing.BackColor = ColorElements_InputFieldsErrorBack
             End Try
             Try
-                If Double.Parse(Label_Moment4_Weight.Text) > Double.Parse(Label_Moment4_Weight_Max.Text) Or Double.Parse(Label_Moment4_Weight.Text) < Double.Parse(Label_Moment4_Weight_Min.Text) Then
-                    Label_Moment4_Weight.BackColor = ColorElements_InputFieldsErrorBack
-                Else : Label_Moment4_Weight.BackColor = ColorElements_InputFieldsBack
+                If Double.Parse(TextBox_Moment4_Weight.Text) > Double.Parse(Label_Moment4_Weight_Max.Text) Or Double.Parse(TextBox_Moment4_Weight.Text) < Double.Parse(Label_Moment4_Weight_Min.Text) Then
+                    TextBox_Moment4_Weight.BackColor = ColorElements_InputFieldsErrorBack
+                Else : TextBox_Moment4_Weight.BackColor = ColorElements_InputFieldsBack
                 End If
             Catch ex As FormatException
-                Label_Moment4_Weight.BackColor = ColorElements_InputFieldsErrorBack
+                TextBox_Moment4_Weight.BackColor = ColorElements_InputFieldsErrorBack
                 Label_WeightSum_Start.BackColor = ColorElements_InputFieldsErrorBack
                 Label_WeightSum_Landing.BackColor = ColorElements_InputFieldsErrorBack
             End Try
             Try
-                If Double.Parse(Label_Moment5_Weight.Text) > Double.Parse(Label_Moment5_Weight_Max.Text) Or Double.Parse(Label_Moment5_Weight.Text) < Double.Parse(Label_Moment5_Weight_Min.Text) Then
-                    Label_Moment5_Weight.BackColor = ColorElements_InputFieldsErrorBack
-                Else : Label_Moment5_Weight.BackColor = ColorElements_InputFieldsBack
+                If Double.Parse(TextBox_Moment5_Weight.Text) > Double.Parse(Label_Moment5_Weight_Max.Text) Or Double.Parse(TextBox_Moment5_Weight.Text) < Double.Parse(Label_Moment5_Weight_Min.Text) Then
+                    TextBox_Moment5_Weight.BackColor = ColorElements_InputFieldsErrorBack
+                Else : TextBox_Moment5_Weight.BackColor = ColorElements_InputFieldsBack
                 End If
             Catch ex As FormatException
-                Label_Moment5_Weight.BackColor = ColorElements_InputFieldsErrorBack
+                TextBox_Moment5_Weight.BackColor = ColorElements_InputFieldsErrorBack
                 Label_WeightSum_Start.BackColor = ColorElements_InputFieldsErrorBack
                 Label_WeightSum_Landing.BackColor = ColorElements_InputFieldsErrorBack
             End Try
@@ -86,7 +86,7 @@ Inherits System.Windows.Forms.Form
             OK_Start_Weight = False
             OK_Start_Moment = False
             Try
-                Label_WeightSum_Start.Text = CStr(Double.Parse(Label_MomentEmpty_Weight.Text) + Double.Parse(Label_MomentTank_Weight.Text) + Double.Parse(Label_Moment1_Weight.Text) + Double.Parse(Label_Moment2_Weight.Text) + Double.Parse(Label_Moment3_Weight.Text) + Double.Parse(Label_Moment4_Weight.Text) + Double.Parse(Label_Moment5_Weight.Text))
+                Label_WeightSum_Start.Text = CStr(Double.Parse(Label_MomentEmpty_Weight.Text) + Double.Parse(Label_MomentTank_Weight.Text) + Double.Parse(TextBox_Moment1_Weight.Text) + Double.Parse(TextBox_Moment2_Weight.Text) + Double.Parse(TextBox_Moment3_Weight.Text) + Double.Parse(TextBox_Moment4_Weight.Text) + Double.Parse(TextBox_Moment5_Weight.Text))
                 ' Element 4 of WeightBalance_Moments_EmptyAircraft is the upper limit for the
                 ' total weight. Take-off and landing both use it, and no lower bound is checked.
                 If Double.Parse(Label_WeightSum_Start.Text) > CDbl(WeightBalance_Moments_EmptyAircraft(4)) Then
@@ -109,7 +109,7 @@ Inherits System.Windows.Forms.Form
                 ' The value written here is the weighted mean arm, not a moment: the sum of weight
                 ' times arm for every item, divided by the total weight, rounded to 2 places.
                 ' Example: 600 at arm 2.00 plus 100 at 2.50 gives (1200 + 250) / 700 = 2.07.
-                Label_MomentSum_Start.Text = CStr(Math.Round((Double.Parse(Label_MomentEmpty_Weight.Text) * Double.Parse(Label_MomentEmpty_Arm.Text) + Double.Parse(Label_MomentTank_Weight.Text) * Double.Parse(Label_MomentTank_Arm.Text) + Double.Parse(Label_Moment1_Weight.Text) * Double.Parse(Label_Moment1_Arm.Text) + Double.Parse(Label_Moment2_Weight.Text) * Double.Parse(Label_Moment2_Arm.Text) + Double.Parse(Label_Moment3_Weight.Text) * Double.Parse(Label_Moment3_Arm.Text) + Double.Parse(Label_Moment4_Weight.Text) * Double.Parse(Label_Moment4_Arm.Text) + Double.Parse(Label_Moment5_Weight.Text) * Double.Parse(Label_Moment5_Arm.Text)) / Double.Parse(Label_WeightSum_Start.Text), 2))
+                Label_MomentSum_Start.Text = CStr(Math.Round((Double.Parse(Label_MomentEmpty_Weight.Text) * Double.Parse(Label_MomentEmpty_Arm.Text) + Double.Parse(Label_MomentTank_Weight.Text) * Double.Parse(Label_MomentTank_Arm.Text) + Double.Parse(TextBox_Moment1_Weight.Text) * Double.Parse(Label_Moment1_Arm.Text) + Double.Parse(TextBox_Moment2_Weight.Text) * Double.Parse(Label_Moment2_Arm.Text) + Double.Parse(TextBox_Moment3_Weight.Text) * Double.Parse(Label_Moment3_Arm.Text) + Double.Parse(TextBox_Moment4_Weight.Text) * Double.Parse(Label_Moment4_Arm.Text) + Double.Parse(TextBox_Moment5_Weight.Text) * Double.Parse(Label_Moment5_Arm.Text)) / Double.Parse(Label_WeightSum_Start.Text), 2))
             Catch ex As FormatException
                 ' Only the weight text is reset. The arm label keeps its earlier value and is
                 ' still range-checked below.
@@ -162,7 +162,7 @@ Inherits System.Windows.Forms.Form
                     m = CInt(Math.Round(((FuelComplete) * Units_FuelWeight), 0))
                 End If
                 Try
-                    Label_WeightSum_Landing.Text = CStr(Double.Parse(Label_MomentEmpty_Weight.Text) + Double.Parse(Label_MomentTank_Weight.Text) - m + Double.Parse(Label_Moment1_Weight.Text) + Double.Parse(Label_Moment2_Weight.Text) + Double.Parse(Label_Moment3_Weight.Text) + Double.Parse(Label_Moment4_Weight.Text) + Double.Parse(Label_Moment5_Weight.Text))
+                    Label_WeightSum_Landing.Text = CStr(Double.Parse(Label_MomentEmpty_Weight.Text) + Double.Parse(Label_MomentTank_Weight.Text) - m + Double.Parse(TextBox_Moment1_Weight.Text) + Double.Parse(TextBox_Moment2_Weight.Text) + Double.Parse(TextBox_Moment3_Weight.Text) + Double.Parse(TextBox_Moment4_Weight.Text) + Double.Parse(TextBox_Moment5_Weight.Text))
                     If Double.Parse(Label_WeightSum_Landing.Text) > CDbl(WeightBalance_Moments_EmptyAircraft(4)) Then
                         Label_WeightSum_Landing.BackColor = ColorElements_InputFieldsErrorBack
                     Else
@@ -176,7 +176,7 @@ Inherits System.Windows.Forms.Form
                 Try
                     ' Only the tank item loses the burn weight m, at the tank arm. Every other
                     ' item keeps its take-off weight and arm.
-                    Label_MomentSum_Landing.Text = CStr(Math.Round((Double.Parse(Label_MomentEmpty_Weight.Text) * Double.Parse(Label_MomentEmpty_Arm.Text) + ((Double.Parse(Label_MomentTank_Weight.Text) - m) * Double.Parse(Label_MomentTank_Arm.Text)) + Double.Parse(Label_Moment1_Weight.Text) * Double.Parse(Label_Moment1_Arm.Text) + Double.Parse(Label_Moment2_Weight.Text) * Double.Parse(Label_Moment2_Arm.Text) + Double.Parse(Label_Moment3_Weight.Text) * Double.Parse(Label_Moment3_Arm.Text) + Double.Parse(Label_Moment4_Weight.Text) * Double.Parse(Label_Moment4_Arm.Text) + Double.Parse(Label_Moment5_Weight.Text) * Double.Parse(Label_Moment5_Arm.Text)) / Double.Parse(Label_WeightSum_Landing.Text), 2))
+                    Label_MomentSum_Landing.Text = CStr(Math.Round((Double.Parse(Label_MomentEmpty_Weight.Text) * Double.Parse(Label_MomentEmpty_Arm.Text) + ((Double.Parse(Label_MomentTank_Weight.Text) - m) * Double.Parse(Label_MomentTank_Arm.Text)) + Double.Parse(TextBox_Moment1_Weight.Text) * Double.Parse(Label_Moment1_Arm.Text) + Double.Parse(TextBox_Moment2_Weight.Text) * Double.Parse(Label_Moment2_Arm.Text) + Double.Parse(TextBox_Moment3_Weight.Text) * Double.Parse(Label_Moment3_Arm.Text) + Double.Parse(TextBox_Moment4_Weight.Text) * Double.Parse(Label_Moment4_Arm.Text) + Double.Parse(TextBox_Moment5_Weight.Text) * Double.Parse(Label_Moment5_Arm.Text)) / Double.Parse(Label_WeightSum_Landing.Text), 2))
                 Catch ex As FormatException : Label_WeightSum_Landing.Text = "0"
                 End Try
                 Try
@@ -290,14 +290,14 @@ Inherits System.Windows.Forms.Form
     ''' Allowed range is -500 to 9999 as a whole number. Text with a decimal part fails
     ''' Integer.Parse and is marked like any other bad input.
     ''' </summary>
-    Private Sub Label_Starting_Elevation_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label_Starting_Elevation.TextChanged
+    Private Sub TextBox_Starting_Elevation_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox_Starting_Elevation.TextChanged
         Try
-            If Integer.Parse(Label_Starting_Elevation.Text) > 9999 Or Integer.Parse(Label_Starting_Elevation.Text) < -500 Then
-                Label_Starting_Elevation.BackColor = ColorElements_InputFieldsErrorBack
-            Else : Label_Starting_Elevation.BackColor = ColorElements_InputFieldsBack
+            If Integer.Parse(TextBox_Starting_Elevation.Text) > 9999 Or Integer.Parse(TextBox_Starting_Elevation.Text) < -500 Then
+                TextBox_Starting_Elevation.BackColor = ColorElements_InputFieldsErrorBack
+            Else : TextBox_Starting_Elevation.BackColor = ColorElements_InputFieldsBack
             End If
-        Catch ex As FormatException : Label_Starting_Elevation.BackColor = ColorElements_InputFieldsErrorBack
-        Catch ex As OverflowException : Label_Starting_Elevation.BackColor = ColorElements_InputFieldsErrorBack
+        Catch ex As FormatException : TextBox_Starting_Elevation.BackColor = ColorElements_InputFieldsErrorBack
+        Catch ex As OverflowException : TextBox_Starting_Elevation.BackColor = ColorElements_InputFieldsErrorBack
         End Try
         ' Out-of-range or unparsable input is only coloured; the recalculation still runs with it.
         CalculateStarting()
@@ -351,7 +351,7 @@ Inherits System.Windows.Forms.Form
         End Try
         CalculateStarting()
     End Sub
-    Private Sub TextBox_Starting_Available_TakeOffGroundRunDistance_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox_Starting_Available_TakeOffGroundRollDistance.TextChanged
+    Private Sub TextBox_Starting_Available_TakeOffGroundRollDistance_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox_Starting_Available_TakeOffGroundRollDistance.TextChanged
         Try
             If Integer.Parse(TextBox_Starting_Available_TakeOffGroundRollDistance.Text) > 15000 Or Integer.Parse(TextBox_Starting_Available_TakeOffGroundRollDistance.Text) < 0 Then
                 TextBox_Starting_Available_TakeOffGroundRollDistance.BackColor = ColorElements_InputFieldsErrorBack

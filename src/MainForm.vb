@@ -18,11 +18,7 @@ Partial Public Class MainForm
     Friend WithEvents Label_Landing_Units_Altitude3 As System.Windows.Forms.Label
     Friend WithEvents Label_Landing_Units_Altitude2 As System.Windows.Forms.Label
     Friend WithEvents Label_Landing_Units_Altitude1 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' Declared as a TextBox despite the Label prefix, so its Text is user input and can be empty
-    ''' or non-numeric when it is read.
-    ''' </summary>
-    Friend WithEvents Label_Landing_Elevation As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Landing_Elevation As System.Windows.Forms.TextBox
     Friend WithEvents Label_Landing_AirportName As System.Windows.Forms.Label
     Friend WithEvents Label73 As System.Windows.Forms.Label
     Friend WithEvents Label66 As System.Windows.Forms.Label
@@ -154,17 +150,13 @@ Partial Public Class MainForm
     Friend WithEvents TabPage_WeightBalance As System.Windows.Forms.TabPage
     Friend WithEvents Label_MomentTank_Arm As System.Windows.Forms.Label
     Friend WithEvents Label_Moment1_Arm As System.Windows.Forms.Label
-    ''' <summary>
-    ''' This one and the other Label_MomentN_Weight fields are TextBoxes, so the user types their
-    ''' weights and the Text can be empty or non-numeric.
-    ''' </summary>
-    Friend WithEvents Label_Moment1_Weight As System.Windows.Forms.TextBox
-    Friend WithEvents Label_Moment2_Weight As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Moment1_Weight As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Moment2_Weight As System.Windows.Forms.TextBox
     Friend WithEvents Label_Moment2_Arm As System.Windows.Forms.Label
     Friend WithEvents Label_Moment2_Weight_Max As System.Windows.Forms.Label
     Friend WithEvents Label_Moment2_Weight_Min As System.Windows.Forms.Label
     Friend WithEvents Label_Moment2_ShownName As System.Windows.Forms.Label
-    Friend WithEvents Label_Moment3_Weight As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Moment3_Weight As System.Windows.Forms.TextBox
     Friend WithEvents Label_Moment3_Arm As System.Windows.Forms.Label
     Friend WithEvents Label_Moment3_Weight_Max As System.Windows.Forms.Label
     Friend WithEvents TabPage_Starting As System.Windows.Forms.TabPage
@@ -184,20 +176,16 @@ Partial Public Class MainForm
     Friend WithEvents Label_WeightUnit2 As System.Windows.Forms.Label
     Friend WithEvents Label_WeightUnit As System.Windows.Forms.Label
     Friend WithEvents Label_WeightUnit3 As System.Windows.Forms.Label
-    Friend WithEvents Label_Moment5_Weight As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Moment5_Weight As System.Windows.Forms.TextBox
     Friend WithEvents Label_Moment5_Arm As System.Windows.Forms.Label
     Friend WithEvents Label_Moment5_Weight_Max As System.Windows.Forms.Label
     Friend WithEvents Label_Moment5_Weight_Min As System.Windows.Forms.Label
     Friend WithEvents Label_Moment5_ShownName As System.Windows.Forms.Label
-    Friend WithEvents Label_Moment4_Weight As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Moment4_Weight As System.Windows.Forms.TextBox
     Friend WithEvents Label_Moment4_Arm As System.Windows.Forms.Label
     Friend WithEvents Label_Moment4_Weight_Max As System.Windows.Forms.Label
     Friend WithEvents Label_Moment4_Weight_Min As System.Windows.Forms.Label
-    ''' <summary>
-    ''' A TextBox despite the Label prefix, so its Text must be checked before it is parsed as an
-    ''' elevation.
-    ''' </summary>
-    Friend WithEvents Label_Starting_Elevation As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox_Starting_Elevation As System.Windows.Forms.TextBox
     Friend WithEvents Label_Moment4_ShownName As System.Windows.Forms.Label
     Friend WithEvents Label27 As System.Windows.Forms.Label
     Friend WithEvents Label28 As System.Windows.Forms.Label

@@ -38,7 +38,7 @@ Public Class AircraftAndWaypointTests
                    Assert.StartsWith("1: Eco: 90 kt with 18 l/h" & vbCrLf & "2: Fast: 100 kt with 24 l/h" & vbCrLf & vbCrLf & "Additional fuel for TAXIING: 3 l" & vbCrLf & "CLIMB: 500 ft/min: 70 kt with 30 l/h", program.Label_Performance.Text)
                    Assert.Equal("100 l (4 l not usable; " & CStr(0.72) & " kg/l)", program.Label_Tank.Text)
                    Assert.Equal("Fast", program.ComboBox_Powersettings.Text)
-                   Assert.Equal({"Pilot", "80", "Bag", "Not used!"}, {program.Label_Moment1_ShownName.Text, program.Label_Moment1_Weight.Text, program.Label_Moment2_ShownName.Text, program.Label_Moment3_ShownName.Text})
+                   Assert.Equal({"Pilot", "80", "Bag", "Not used!"}, {program.Label_Moment1_ShownName.Text, program.TextBox_Moment1_Weight.Text, program.Label_Moment2_ShownName.Text, program.Label_Moment3_ShownName.Text})
                    Assert.Equal({4, 100, 100}, {program.TrackBar_Fuel.Minimum, program.TrackBar_Fuel.Maximum, program.TrackBar_Fuel.Value})
                    Assert.Equal("72", program.Label_MomentTank_Weight.Text)
                    Assert.Empty(Ui.Messages)

@@ -4,7 +4,7 @@ Public Class PerformanceTests
     Public Sub TakeOffDistancesFromElevationQnhTemperatureSlopeAndSurface()
         Ui.Run(Sub()
                    Dim program As MainForm = Ui.StartProgram("DefaultAircraftFileName", Ui.Data("data/Trainer.aft"))
-                   program.Label_Starting_Elevation.Text = "1500"
+                   program.TextBox_Starting_Elevation.Text = "1500"
                    program.TextBox_Starting_QNH.Text = "1020"
                    program.TextBox_Starting_Temp.Text = "25"
                    program.TextBox_Starting_Slope.Text = "2"
@@ -23,7 +23,7 @@ Public Class PerformanceTests
         Ui.Run(Sub()
                    Dim program As MainForm = Ui.StartTrainer()
                    Ui.Press(program.Button_CalculateRoute)
-                   Assert.Equal({"CHARLIE", "800"}, {program.Label_Landing_AirportName.Text, program.Label_Landing_Elevation.Text})
+                   Assert.Equal({"CHARLIE", "800"}, {program.Label_Landing_AirportName.Text, program.TextBox_Landing_Elevation.Text})
                    program.TextBox_Landing_Available_LandingDistance.Text = "400"
                    program.TextBox_Landing_Available_LandingGroundRollDistance.Text = "300"
                    Assert.Equal({"800", "992", "384", "165", "16", "135"}, {program.Label_Landing_PressureAlt.Text, program.Label_Landing_DensityAlt.Text, program.Label_Landing_Necessary_LandingDistance.Text, program.Label_Landing_Necessary_LandingGroundRollDistance.Text, program.Label_Landing_Spare_LandingDistance.Text, program.Label_Landing_Spare_LandingGroundRollDistance.Text})

@@ -11,9 +11,9 @@ Public Class WeightBalanceTests
                    Assert.Equal({"752", CStr(0.95)}, {sums(0).Text, sums(1).Text})
                    Assert.All(sums, Sub(sum) Assert.Equal(Color.Green, sum.BackColor))
 
-                   program.Label_Moment1_Weight.Text = "350"
+                   program.TextBox_Moment1_Weight.Text = "350"
                    Assert.Equal({"1022", CStr(0.94)}, {sums(0).Text, sums(1).Text})
-                   Assert.Equal(Color.White, program.Label_Moment1_Weight.BackColor)
+                   Assert.Equal(Color.White, program.TextBox_Moment1_Weight.BackColor)
                    Assert.All(sums, Sub(sum) Assert.Equal(Color.Red, sum.BackColor))
                    Assert.Empty(Ui.Messages)
                End Sub)
