@@ -174,8 +174,7 @@ Public Class CalculatorForm
                 Dim startindex As Integer = Me.ComboBox_Waypoints.Text.LastIndexOf("[") + 1
                 Dim endindex As Integer = Me.ComboBox_Waypoints.Text.LastIndexOf("]")
                 Dim length As Integer = endindex - startindex
-                Dim Koordinaten As String = ""
-                Koordinaten = Me.ComboBox_Waypoints.Text.Substring(startindex, length)
+                Dim Koordinaten As String = Me.ComboBox_Waypoints.Text.Substring(startindex, length)
                 Dim splits() As String
                 splits = Split(Koordinaten, "/")
                 Dim dblLatGeoDez As Double = 0

@@ -14,9 +14,6 @@ Friend Module GeoFunctions
 			Distance_radian = Distance2Radian(Distance)
 			TC_radian = Degrees2Radian(TC)
 
-			LatNew_radian = 0
-			LongNew_radian = 0
-
 			LatNew_radian = System.Math.Asin(System.Math.Sin(LatOld_radian) * System.Math.Cos(Distance_radian) + System.Math.Cos(LatOld_radian) * System.Math.Sin(Distance_radian) * System.Math.Cos(TC_radian))
 
 			If System.Math.Cos(LatOld_radian) = 0 Then

@@ -229,7 +229,6 @@ Partial Public Class MainForm
 
                 dt_Route.AcceptChanges()
 
-                i = 0
                 ' Row 0 has no leg. Each later row holds the values for the leg from the row
                 ' before it.
                 For i = 0 To dt_Route.Rows.Count - 1
@@ -317,9 +316,6 @@ Partial Public Class MainForm
                 ReDim array_stringcombo(dt_WP.Rows.Count - 1)
 
                 For i = 0 To dt_WP.Rows.Count - 1
-                    'init dist to init
-                    dbl_DIST_Waypoint = 0
-
                     dbl_DIST_Waypoint = GeoFunctions.DistanceBetweenCoordinates(destLat, destLong, GeoFunctions.ConvertGeoMinInGeoDec(dt_WP.Rows(i).Item("Lat")), GeoFunctions.ConvertGeoMinInGeoDec(dt_WP.Rows(i).Item("Long")))
 
                     values_dist(i) = Math.Round(dbl_DIST_Waypoint, 1)

@@ -52,8 +52,7 @@ Partial Public Class MainForm
             ElseIf table.Rows.Count = 0 Then
                 MsgBox("No correct Waypoints loaded!") 'no rows in table
             Else
-                Dim dv As DataView = New DataView
-                dv = table.DefaultView
+                Dim dv As DataView = table.DefaultView
                 ' The selected item is used as the sort column, so every item in ComboBox_OrderBy
                 ' must match a column name of the waypoint table.
                 dv.Sort = ComboBox_OrderBy.SelectedItem & " ASC"
@@ -115,7 +114,7 @@ Partial Public Class MainForm
                 Dim wp As String
                 For i As Integer = 0 To tableR.Rows.Count - 1
                     'OziEx converts .wpt names < 6 chars ,A001,A002 ,A102,A103,A104,A305 to wp-001,wp-002 .. wp-005,wp-006
-                    Dim c As Object : c = Double.Parse(CStr(tableR.Rows(i)("ID"))) / 10
+                    Dim c As Double = Double.Parse(CStr(tableR.Rows(i)("ID"))) / 10
                     Dim ic As Integer
                     If (c - (Math.Floor(c))) = 0 Then
                         ic = 0
@@ -153,7 +152,7 @@ Partial Public Class MainForm
                     ' Fields are comma-separated, so any decimal comma from the current culture is
                     ' turned into a point. Otherwise a latitude such as 47,5 would split into two
                     ' fields.
-                    SR.WriteLine("W," & wp & "," & Replace(CStr(GeoFunctions.ConvertGeoMinInGeoDec(tableR.Rows(i)("Lat"))), ",", ".") & "," & Replace(CStr(GeoFunctions.ConvertGeoMinInGeoDec(tableR.Rows(i)("Long"))), ",", ".") & "," & CInt(ic))
+                    SR.WriteLine("W," & wp & "," & Replace(CStr(GeoFunctions.ConvertGeoMinInGeoDec(tableR.Rows(i)("Lat"))), ",", ".") & "," & Replace(CStr(GeoFunctions.ConvertGeoMinInGeoDec(tableR.Rows(i)("Long"))), ",", ".") & "," & ic)
                 Next
                 SaveRouteFile = True
             End If

@@ -344,7 +344,6 @@ Partial Public Class MainForm
 
         Dim objDataTableRoute As DataTable
         Dim i As Integer
-        Dim tas As Double
         Dim routeSort As Double
 
         Try
@@ -394,7 +393,6 @@ Partial Public Class MainForm
 
 
                 For i = 0 To objDataTableRoute.Rows.Count - 1
-                    tas = 0
                     '***************************************************************************************************************
                     'First line filled with values (asteriks)
                     If i = 0 Then

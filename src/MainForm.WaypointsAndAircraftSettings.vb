@@ -153,8 +153,8 @@ Partial Public Class MainForm
 			' FindWindow returns zero when no window has this exact title.
 			handle = FindWindow(Nothing, "OziExplorer")
 
-			If handle.ToInt32 <> System.IntPtr.Zero.ToInt32 Then
-				rc = SendMessage(handle, &H405, 0, &H78)
+			If handle <> System.IntPtr.Zero Then
+				rc = SendMessage(handle, WM_USER + 5, 0, &H78)
 				' Only a return value of 1 counts as success; any other value is reported as the
 				' API not working.
 				If rc = 1 Then
@@ -241,7 +241,6 @@ Partial Public Class MainForm
 					Dim i As Integer
 					Dim calcDistance As Double
 					For i = 0 To oTableWaypoint.Rows.Count - 1
-						calcDistance = 0
 						calcDistance = GeoFunctions.DistanceBetweenCoordinates(actPosLat, actPosLong, _
 							GeoFunctions.ConvertGeoMinInGeoDec(oTableWaypoint.Rows(i).Item("Lat")),GeoFunctions.ConvertGeoMinInGeoDec(oTableWaypoint.Rows(i).Item("Long")))
 						' Rounded to one decimal place, e.g. 12.345 becomes 12.3.

@@ -6,18 +6,17 @@ Inherits System.Windows.Forms.Form
 #Region " Calculate WeightandBalance"
     Private Function CalculateWB()
         Try
-            Dim LogNoTank As Boolean = False
+            Dim FuelAdded As Boolean = False
             Dim OK_Start_Weight As Boolean
             Dim OK_Start_Moment As Boolean
             Dim OK_Landing_Weight As Boolean
             Dim OK_Landing_Moment As Boolean
-            LogNoTank = False
             'Check if fuel is added, if not show "No Route selected" of the five values
             Label_WB_NoRoute.Visible = True
             ' This is a text comparison. Any text other than exactly "0", including an empty label
             ' or "0.0", counts as fuel added and enables the landing check.
             If Not Label_FuelComplete.Text = "0" Then
-                LogNoTank = True
+                FuelAdded = True
                 Label_WB_NoRoute.Visible = False
             End If
             ' Copied on every call so the unit labels always match Label_WeightUnit.
@@ -148,7 +147,7 @@ Inherits System.Windows.Forms.Form
             OK_Landing_Moment = False
             ' Without fuel the landing labels are not touched. They keep the values and colours
             ' from the last call that had fuel.
-            If LogNoTank = True Then
+            If FuelAdded = True Then
                 Dim m As Integer = 0
                 ' Burn is FuelComplete, capped at the trackbar value minus
                 ' Performance_TankCapacyNotUsableFuel. Example: trackbar 100, unusable 5 and

@@ -56,7 +56,7 @@ Partial Public Class MainForm
             ' holding. Column 1 is used as a speed, both as the divisor for the alternate distance
             ' and as the TAS written to the legs.
             Dim FFcl As Integer = CInt(Performance_PowerSettings(ComboBox_Powersettings.SelectedIndex, 2))
-            Dim FFcr As Integer = CInt(Performance_PowerSettings(ComboBox_Powersettings.SelectedIndex, 1))
+            Dim TAScr As Integer = CInt(Performance_PowerSettings(ComboBox_Powersettings.SelectedIndex, 1))
 
             Dim i As Integer
             ' Row 0 is the start point and has no leg of its own, so it is skipped.
@@ -96,10 +96,9 @@ Partial Public Class MainForm
                 Dim Startposit, Endposit, Length As Integer
                 ' The alternate's coordinates are read from the last "[lat/long]" pair in the
                 ' combo text. The distance is measured from the last route row.
-                Startposit = CInt(ComboBox_AlternateAirport.Text.LastIndexOf("[") + 1)
-                Endposit = CInt(ComboBox_AlternateAirport.Text.LastIndexOf("]"))
-                Length = CInt(Endposit - Startposit)
-                TAv = ""
+                Startposit = ComboBox_AlternateAirport.Text.LastIndexOf("[") + 1
+                Endposit = ComboBox_AlternateAirport.Text.LastIndexOf("]")
+                Length = Endposit - Startposit
                 TAv = ComboBox_AlternateAirport.Text.Substring(Startposit, Length)
                 Dim TA_LatLong() As String = Split(TAv, "/")
                 Dim TA_Lat, TA_Long, Dist As Double
@@ -112,7 +111,7 @@ Partial Public Class MainForm
 
                 ' The alternate distance divided by the column-1 speed gives whole minutes. For
                 ' example, 45 at 90 gives 30 min, and at a flow of 8 that is 4.0 fuel.
-                TA = CInt(Dist / FFcr * 60)
+                TA = CInt(Dist / TAScr * 60)
 
                 'Calculate FuelUsage for Alternate Airport
                 FA = Math.Round(TA / 60 * FFcl, 1)
@@ -251,7 +250,7 @@ Partial Public Class MainForm
                                 Cursor.Current = Cursors.Default
                                 Exit Sub
                             Else
-                                DataGridRoute_DataSource.Rows(i).Item("ALT_ELEV") = CStr(TextBox_ALTELEV.Text)
+                                DataGridRoute_DataSource.Rows(i).Item("ALT_ELEV") = TextBox_ALTELEV.Text
                             End If
 
                         Catch formatEx As FormatException
@@ -272,7 +271,7 @@ Partial Public Class MainForm
                             Else
                                 ' The wind direction is stored as formatted text, while the wind
                                 ' velocity below is stored as an Integer.
-                                DataGridRoute_DataSource.Rows(i).Item("WD") = CStr(FormatDegrees(WD))
+                                DataGridRoute_DataSource.Rows(i).Item("WD") = FormatDegrees(WD)
                             End If
                         Catch formatEx As FormatException
                             Cursor.Current = Cursors.Default
@@ -307,7 +306,7 @@ Partial Public Class MainForm
                             MsgBox("Set Altitude is higher than the max. Altitude of the Aircraft!")
                             Exit Sub
                         Else
-                            DataGridRoute_DataSource.Rows(ComboBox_ValuesForLegs.SelectedIndex - 1).Item("ALT_ELEV") = CStr(TextBox_ALTELEV.Text)
+                            DataGridRoute_DataSource.Rows(ComboBox_ValuesForLegs.SelectedIndex - 1).Item("ALT_ELEV") = TextBox_ALTELEV.Text
                         End If
                     Catch formatEx As FormatException
                         Cursor.Current = Cursors.Default
@@ -324,7 +323,7 @@ Partial Public Class MainForm
                             MsgBox("Set WD is not valid" & vbNewLine & "(0 <= WD <= 359)!")
                             Exit Sub
                         Else
-                            DataGridRoute_DataSource.Rows(ComboBox_ValuesForLegs.SelectedIndex - 1).Item("WD") = CStr(FormatDegrees(WD))
+                            DataGridRoute_DataSource.Rows(ComboBox_ValuesForLegs.SelectedIndex - 1).Item("WD") = FormatDegrees(WD)
                         End If
                     Catch formatEx As FormatException
                         Cursor.Current = Cursors.Default
@@ -378,11 +377,11 @@ Partial Public Class MainForm
 
             ' The column-1 value becomes the TAS of every leg. Row 0 has no leg and keeps its
             ' value.
-            Dim FFcl As Integer = CInt(Performance_PowerSettings(ComboBox_Powersettings.SelectedIndex, 1))
+            Dim tas As Integer = CInt(Performance_PowerSettings(ComboBox_Powersettings.SelectedIndex, 1))
 
             Dim i As Integer
             For i = 1 To DataGridRoute_DataSource.Rows.Count - 1
-                DataGridRoute_DataSource.Rows(i).Item("TAS") = FFcl
+                DataGridRoute_DataSource.Rows(i).Item("TAS") = tas
             Next
 
         Catch ex As Exception
@@ -410,7 +409,7 @@ Partial Public Class MainForm
                 ' The parse only checks the entry. The text is stored exactly as typed, and only
                 ' in the start row's ETO. Parsing follows the current culture.
                 Dim tmpTime As DateTime = DateTime.Parse(TextBox_StartTime.Text)
-                DataGridRoute_DataSource.Rows(0).Item("ETO") = CStr(TextBox_StartTime.Text)
+                DataGridRoute_DataSource.Rows(0).Item("ETO") = TextBox_StartTime.Text
             Catch formatEx As FormatException
                 Cursor.Current = Cursors.Default
                 MsgBox("Set Time is not a valid time" & vbNewLine & " (Format is hour : minute)!")
