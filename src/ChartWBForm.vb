@@ -184,7 +184,6 @@ Public Class ChartWBForm
 
             ' draw points of the load points in format
             pointSize = 8
-            Dim pointRectangle As Rectangle
             Dim pointColor As SolidBrush
             Dim pointText As String
 

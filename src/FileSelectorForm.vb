@@ -112,7 +112,6 @@ Public Class FileSelectorForm
         parentNode.Nodes.Clear()
         Dim arrFileNames() As String
         Dim arrFiles() As FileInfo
-        Dim arrFileExt() As String
         Dim index As Integer
         Dim filter() As String
         Dim icmpr As IComparer

@@ -552,27 +552,27 @@ Partial Public Class MainForm
 
 #End Region
 
-#Region " Debugging "
+#Region " Route Values "
 
     Private Sub TextBox_ALTELEV_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox_ALTELEV.TextChanged
         ' A lone "-" keeps the normal colour instead of the error colour a failed Integer.Parse
         ' would give. This handler only colours the field and triggers no calculation.
         If TextBox_ALTELEV.Text = "-" Then
-            TextBox_ALTELEV.BackColor = Me.ColorElements_InputFieldsBack
+            TextBox_ALTELEV.BackColor = ColorElements_InputFieldsBack
         Else
             Try
                 ' The lower limit is fixed at -1000, and the upper limit follows
                 ' Performance_MaxAltitude.
                 If Integer.Parse(TextBox_ALTELEV.Text) > Me.Performance_MaxAltitude Or Integer.Parse(TextBox_ALTELEV.Text) < -1000 Then
-                    TextBox_ALTELEV.BackColor = Me.ColorElements_InputFieldsErrorBack
+                    TextBox_ALTELEV.BackColor = ColorElements_InputFieldsErrorBack
                 Else
-                    TextBox_ALTELEV.BackColor = Me.ColorElements_InputFieldsBack
+                    TextBox_ALTELEV.BackColor = ColorElements_InputFieldsBack
                 End If
 
             Catch ex As FormatException
-                TextBox_ALTELEV.BackColor = Me.ColorElements_InputFieldsErrorBack
+                TextBox_ALTELEV.BackColor = ColorElements_InputFieldsErrorBack
             Catch ex As OverflowException
-                TextBox_ALTELEV.BackColor = Me.ColorElements_InputFieldsErrorBack
+                TextBox_ALTELEV.BackColor = ColorElements_InputFieldsErrorBack
             End Try
         End If
     End Sub

@@ -46,7 +46,7 @@ Partial Public Class MainForm
         'reorder grid control (wp append in select dialog)
         Try
             Cursor.Current = Cursors.WaitCursor
-            Dim table As DataTable = CType(Me.DataGridWaypoint.DataSource, DataTable)
+            Dim table As DataTable = CType(DataGridWaypoint.DataSource, DataTable)
             If table Is Nothing Then
                 MsgBox("No Waypoints loaded!") 'no waypoints loaded
             ElseIf table.Rows.Count = 0 Then
@@ -98,7 +98,7 @@ Partial Public Class MainForm
         ' complete write returns True.
         Try
             Cursor.Current = Cursors.WaitCursor
-            Dim tableR As DataTable = CType(Me.DataGridRoute.DataSource, DataTable)
+            Dim tableR As DataTable = CType(DataGridRoute.DataSource, DataTable)
             If tableR Is Nothing Then
                 MsgBox("No Route loaded!") 'no waypoints loaded
             ElseIf tableR.Rows.Count < 2 Then
@@ -210,7 +210,7 @@ Partial Public Class MainForm
     Private Sub Button_RouteChart_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button_RouteChart.Click
         Try
             Dim newChartForm As New ChartRouteForm
-            Dim tableR As DataTable = CType(Me.DataGridRoute.DataSource, DataTable)
+            Dim tableR As DataTable = CType(DataGridRoute.DataSource, DataTable)
             newChartForm.waypoints = Nothing
             If Not (tableR Is Nothing) AndAlso tableR.Rows.Count > 1 AndAlso tableR.Rows(1)("DIST_LEG") <> "-" Then
                 Dim waypoints(tableR.Rows.Count - 1, 3) As String

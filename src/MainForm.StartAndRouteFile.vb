@@ -11,7 +11,6 @@ Imports System.Data.OleDb
 Imports System.Data.SqlClient
 
 Imports GAviator.GeoFunctions
-Imports GAviator.NavigationFunctions
 
 Imports System.IO
 Imports System.Text
@@ -90,78 +89,78 @@ Partial Public Class MainForm
 
 
             'Set backcolor for the marker lines
-            Me.Label_WeightBalance_Line1.BackColor = Me.ColorElements_MarkerLinesBack
-            Me.Label_WeightBalance_Line2.BackColor = Me.ColorElements_MarkerLinesBack
-            Me.Label_WeightBalance_Line3.BackColor = Me.ColorElements_MarkerLinesBack
-            Me.Label_WeightBalance_Line4.BackColor = Me.ColorElements_MarkerLinesBack
+            Me.Label_WeightBalance_Line1.BackColor = ColorElements_MarkerLinesBack
+            Me.Label_WeightBalance_Line2.BackColor = ColorElements_MarkerLinesBack
+            Me.Label_WeightBalance_Line3.BackColor = ColorElements_MarkerLinesBack
+            Me.Label_WeightBalance_Line4.BackColor = ColorElements_MarkerLinesBack
 
-            Me.Label_Aircraft_Line1.BackColor = Me.ColorElements_MarkerLinesBack
+            Me.Label_Aircraft_Line1.BackColor = ColorElements_MarkerLinesBack
 
-            Me.Label_Fuel_Line1.BackColor = Me.ColorElements_MarkerLinesBack
-            Me.Label_Fuel_Line2.BackColor = Me.ColorElements_MarkerLinesBack
-            Me.Label_Starting_Line1.BackColor = Me.ColorElements_MarkerLinesBack
-            Me.Label_Starting_Line2.BackColor = Me.ColorElements_MarkerLinesBack
-            Me.Label_Landing_Line1.BackColor = Me.ColorElements_MarkerLinesBack
-            Me.Label_Landing_Line2.BackColor = Me.ColorElements_MarkerLinesBack
-            Me.Label_Fuel_LineWhite.BackColor = Me.ColorElements_TextNormalBack
+            Me.Label_Fuel_Line1.BackColor = ColorElements_MarkerLinesBack
+            Me.Label_Fuel_Line2.BackColor = ColorElements_MarkerLinesBack
+            Me.Label_Starting_Line1.BackColor = ColorElements_MarkerLinesBack
+            Me.Label_Starting_Line2.BackColor = ColorElements_MarkerLinesBack
+            Me.Label_Landing_Line1.BackColor = ColorElements_MarkerLinesBack
+            Me.Label_Landing_Line2.BackColor = ColorElements_MarkerLinesBack
+            Me.Label_Fuel_LineWhite.BackColor = ColorElements_TextNormalBack
 
             'Set backcolor
-            Me.BackColor = Me.ColorElements_TextNormalBack
-            Me.TabControl_Main.BackColor = Me.ColorElements_TextNormalBack
-            Me.TabControl_Main.TabPages(0).BackColor = Me.ColorElements_TextNormalBack
-            Me.TabControl_Main.TabPages(1).BackColor = Me.ColorElements_TextNormalBack
-            Me.TabControl_Main.TabPages(2).BackColor = Me.ColorElements_TextNormalBack
-            Me.TabControl_Main.TabPages(3).BackColor = Me.ColorElements_TextNormalBack
-            Me.TabControl_Main.TabPages(4).BackColor = Me.ColorElements_TextNormalBack
-            Me.TabControl_Main.TabPages(5).BackColor = Me.ColorElements_TextNormalBack
-            Me.TabControl_Main.TabPages(6).BackColor = Me.ColorElements_TextNormalBack
+            Me.BackColor = ColorElements_TextNormalBack
+            Me.TabControl_Main.BackColor = ColorElements_TextNormalBack
+            Me.TabControl_Main.TabPages(0).BackColor = ColorElements_TextNormalBack
+            Me.TabControl_Main.TabPages(1).BackColor = ColorElements_TextNormalBack
+            Me.TabControl_Main.TabPages(2).BackColor = ColorElements_TextNormalBack
+            Me.TabControl_Main.TabPages(3).BackColor = ColorElements_TextNormalBack
+            Me.TabControl_Main.TabPages(4).BackColor = ColorElements_TextNormalBack
+            Me.TabControl_Main.TabPages(5).BackColor = ColorElements_TextNormalBack
+            Me.TabControl_Main.TabPages(6).BackColor = ColorElements_TextNormalBack
 
             'Set backcolor for action buttons/comboboxes
-            Me.Button_LoadAircraft.BackColor = Me.ColorElements_ActionButtonsBack
-            Me.Button_OpenWaypointFile.BackColor = Me.ColorElements_ActionButtonsBack
-            Me.ComboBox_OrderBy.BackColor = Me.ColorElements_ActionButtonsBack
-            Me.Button_WaypointFormatChange.BackColor = Me.ColorElements_ActionButtonsBack
+            Me.Button_LoadAircraft.BackColor = ColorElements_ActionButtonsBack
+            Me.Button_OpenWaypointFile.BackColor = ColorElements_ActionButtonsBack
+            Me.ComboBox_OrderBy.BackColor = ColorElements_ActionButtonsBack
+            Me.Button_WaypointFormatChange.BackColor = ColorElements_ActionButtonsBack
 
-            Me.DataGridWaypoint.BackColor = Me.ColorElements_TextNormalBack
-            Me.DataGridWaypoint.SelectionBackColor = Me.ColorElements_TextNormalBack
-            Me.DataGridWaypoint.SelectionForeColor = Color.Black
-            Me.DataGridWaypoint.HeaderBackColor = Me.ColorElements_TextNormalBack
-            Me.DataGridWaypoint.HeaderForeColor = Color.Black
-            Me.DataGridWaypoint.GridLineColor = Me.ColorElements_MarkerLinesBack
+            DataGridWaypoint.BackColor = ColorElements_TextNormalBack
+            DataGridWaypoint.SelectionBackColor = ColorElements_TextNormalBack
+            DataGridWaypoint.SelectionForeColor = Color.Black
+            DataGridWaypoint.HeaderBackColor = ColorElements_TextNormalBack
+            DataGridWaypoint.HeaderForeColor = Color.Black
+            DataGridWaypoint.GridLineColor = ColorElements_MarkerLinesBack
 
-            Me.Button_GetPositionFromOzi.BackColor = Me.ColorElements_ActionButtonsBack
-            Me.TextBox_ActPos_Lat.BackColor = Me.ColorElements_InputFieldsBack
-            Me.TextBox_ActPos_Long.BackColor = Me.ColorElements_InputFieldsBack
-            Me.Button_SortNextWaypoints.BackColor = Me.ColorElements_ActionButtonsBack
+            Me.Button_GetPositionFromOzi.BackColor = ColorElements_ActionButtonsBack
+            Me.TextBox_ActPos_Lat.BackColor = ColorElements_InputFieldsBack
+            Me.TextBox_ActPos_Long.BackColor = ColorElements_InputFieldsBack
+            Me.Button_SortNextWaypoints.BackColor = ColorElements_ActionButtonsBack
 
-            Me.Button_OpenRouteFile.BackColor = Me.ColorElements_ActionButtonsBack
-            Me.Button_CalculateRoute.BackColor = Me.ColorElements_ActionButtonsBack
-            Me.Button_RouteFormatChange.BackColor = Me.ColorElements_ActionButtonsBack
+            Me.Button_OpenRouteFile.BackColor = ColorElements_ActionButtonsBack
+            Me.Button_CalculateRoute.BackColor = ColorElements_ActionButtonsBack
+            Me.Button_RouteFormatChange.BackColor = ColorElements_ActionButtonsBack
 
-            Me.DataGridRoute.BackColor = Me.ColorElements_TextNormalBack
-            Me.DataGridRoute.SelectionBackColor = Me.ColorElements_TextNormalBack
-            Me.DataGridRoute.SelectionForeColor = Color.Black
-            Me.DataGridRoute.HeaderBackColor = Me.ColorElements_TextNormalBack
-            Me.DataGridRoute.HeaderForeColor = Color.Black
-            Me.DataGridRoute.GridLineColor = Me.ColorElements_MarkerLinesBack
+            DataGridRoute.BackColor = ColorElements_TextNormalBack
+            DataGridRoute.SelectionBackColor = ColorElements_TextNormalBack
+            DataGridRoute.SelectionForeColor = Color.Black
+            DataGridRoute.HeaderBackColor = ColorElements_TextNormalBack
+            DataGridRoute.HeaderForeColor = Color.Black
+            DataGridRoute.GridLineColor = ColorElements_MarkerLinesBack
 
-            Me.Button_SetValues.BackColor = Me.ColorElements_ActionButtonsBack
-            Me.ComboBox_ValuesForLegs.BackColor = Me.ColorElements_ActionButtonsBack
-            Me.TextBox_ALTELEV.BackColor = Me.ColorElements_InputFieldsBack
-            Me.TextBox_WD.BackColor = Me.ColorElements_InputFieldsBack
-            Me.TextBox_WV.BackColor = Me.ColorElements_InputFieldsBack
-            Me.ComboBox_Powersettings.BackColor = Me.ColorElements_ActionButtonsBack
-            Me.Button_SetStartTime.BackColor = Me.ColorElements_ActionButtonsBack
-            Me.ComboBox_SetStartTimeSwitch.BackColor = Me.ColorElements_ActionButtonsBack
-            Me.TextBox_StartTime.BackColor = Me.ColorElements_InputFieldsBack
-            Me.Button_SaveRoute.BackColor = Me.ColorElements_ActionButtonsBack
-            Me.Button_RouteChart.BackColor = Me.ColorElements_ActionButtonsBack
-            Me.ComboBox_AlternateAirport.BackColor = Me.ColorElements_ActionButtonsBack
+            Me.Button_SetValues.BackColor = ColorElements_ActionButtonsBack
+            Me.ComboBox_ValuesForLegs.BackColor = ColorElements_ActionButtonsBack
+            Me.TextBox_ALTELEV.BackColor = ColorElements_InputFieldsBack
+            Me.TextBox_WD.BackColor = ColorElements_InputFieldsBack
+            Me.TextBox_WV.BackColor = ColorElements_InputFieldsBack
+            Me.ComboBox_Powersettings.BackColor = ColorElements_ActionButtonsBack
+            Me.Button_SetStartTime.BackColor = ColorElements_ActionButtonsBack
+            Me.ComboBox_SetStartTimeSwitch.BackColor = ColorElements_ActionButtonsBack
+            Me.TextBox_StartTime.BackColor = ColorElements_InputFieldsBack
+            Me.Button_SaveRoute.BackColor = ColorElements_ActionButtonsBack
+            Me.Button_RouteChart.BackColor = ColorElements_ActionButtonsBack
+            Me.ComboBox_AlternateAirport.BackColor = ColorElements_ActionButtonsBack
 
-            Me.Button_CalculateFuel.BackColor = Me.ColorElements_ActionButtonsBack
-            Me.Button_Fuel_FuelSummary_Use.BackColor = Me.ColorElements_ActionButtonsBack
-            Me.Button_Fuel_FuelSummary_Organize.BackColor = Me.ColorElements_ActionButtonsBack
-            Me.Button_ShowChart.BackColor = Me.ColorElements_ActionButtonsBack
+            Me.Button_CalculateFuel.BackColor = ColorElements_ActionButtonsBack
+            Me.Button_Fuel_FuelSummary_Use.BackColor = ColorElements_ActionButtonsBack
+            Me.Button_Fuel_FuelSummary_Organize.BackColor = ColorElements_ActionButtonsBack
+            Me.Button_ShowChart.BackColor = ColorElements_ActionButtonsBack
 
         Catch ex As Exception
             ' A failure here leaves the form created but only partly styled.
