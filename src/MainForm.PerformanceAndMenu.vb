@@ -11,7 +11,7 @@ Partial Public Class MainForm
     ''' slope, then surface. The percentages therefore compound rather than add, and reordering the
     ''' steps changes the result.
     ''' </summary>
-    Private Function CalculateStarting() As Object
+    Private Sub CalculateStarting()
         ' Empty or unparsable elevation, QNH, temperature or slope ends the method at that step
         ' through the empty Catch blocks. Labels after that point keep their previous values, and
         ' the input handlers have already coloured the field as an error.
@@ -190,14 +190,14 @@ Partial Public Class MainForm
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             MsgBox(ex.ToString)
         End Try
-    End Function
+    End Sub
 
     ''' <summary>
     ''' This mirrors CalculateStarting step for step, using the landing controls and the
     ''' Performance_Distances_Landing values. A change to any formula or factor must be made in
     ''' both.
     ''' </summary>
-    Private Function CalculateLanding() As Object
+    Private Sub CalculateLanding()
         Try
 
             ' *************************
@@ -338,7 +338,7 @@ Partial Public Class MainForm
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             MsgBox(ex.ToString)
         End Try
-    End Function
+    End Sub
 
     ''' <summary>
     ''' Unchecking grass also unchecks its options, so none of their factors can remain. Each of

@@ -299,7 +299,7 @@ Partial Public Class MainForm
     ''' Lists every waypoint, sorted by distance from the given point. A latitude or longitude of
     ''' exactly 0 leaves the list untouched.
     ''' </summary>
-    Private Function PopulateNextWaypointsAsAlternate(ByVal destLat As Double, ByVal destLong As Double)
+    Private Sub PopulateNextWaypointsAsAlternate(ByVal destLat As Double, ByVal destLong As Double)
         Try
             Dim dt_WP As DataTable = CType(DataGridWaypoint.DataSource, DataTable)
             Dim dbl_DIST_Waypoint As Double
@@ -351,6 +351,6 @@ Partial Public Class MainForm
             MsgBox(ex.ToString())
 
         End Try
-    End Function
+    End Sub
 
 End Class

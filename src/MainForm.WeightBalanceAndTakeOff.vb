@@ -4,7 +4,7 @@ Partial Public Class MainForm
 Inherits System.Windows.Forms.Form
 
 #Region " Calculate WeightandBalance"
-    Private Function CalculateWB()
+    Private Sub CalculateWB()
         Try
             Dim FuelAdded As Boolean = False
             Dim OK_Start_Weight As Boolean
@@ -213,7 +213,7 @@ Inherits System.Windows.Forms.Form
             Cursor.Current = Cursors.Default
             MsgBox(ex.ToString)
         End Try
-    End Function
+    End Sub
 #End Region
 
 #Region " Changed Values calculate Wind S&L and Take-Off"
